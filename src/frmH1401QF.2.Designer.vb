@@ -1,0 +1,55 @@
+Partial Class frmH1401QF
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CntFP As cntFkeyPanel.cntFkeyPanel
+    Friend WithEvents CntHP As cntHaedPanel.cntHeadPanel
+    Friend WithEvents pnlKey As System.Windows.Forms.Panel
+    Friend WithEvents lblTenpoCD As System.Windows.Forms.Label
+    Friend WithEvents lblTenpoNM As System.Windows.Forms.Label
+    Friend WithEvents lblTantoCD As System.Windows.Forms.Label
+    Friend WithEvents lbl顧客CCD As System.Windows.Forms.Label
+    Friend WithEvents lblTantoNM As System.Windows.Forms.Label
+    Friend WithEvents lbl顧客NM As System.Windows.Forms.Label
+    Friend WithEvents lblDDate As System.Windows.Forms.Label
+    Friend WithEvents lblDenp As System.Windows.Forms.Label
+    Friend WithEvents txtDenp As NnsTextBox.NnsTextBox
+    Friend WithEvents txtS_Date As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl区分 As System.Windows.Forms.Label
+    Friend WithEvents txtTenpo As NnsTextBox.NnsTextBox
+    Friend WithEvents txtTanto As NnsTextBox.NnsTextBox
+    Friend WithEvents txt顧客 As NnsTextBox.NnsTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboKUBUN As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlTAIL As System.Windows.Forms.Panel
+    Friend WithEvents lblTarari As System.Windows.Forms.Label
+    Friend WithEvents lblTURkei As System.Windows.Forms.Label
+    Friend WithEvents cboTenpo As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTanto As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents lblTtax As System.Windows.Forms.Label
+    Friend WithEvents lbl受注連番CD As System.Windows.Forms.Label
+    Friend WithEvents lbl受注連番 As System.Windows.Forms.Label
+    Friend WithEvents txt納入先 As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl納入先NM As System.Windows.Forms.Label
+    Friend WithEvents lbl納入先CD As System.Windows.Forms.Label
+    Friend WithEvents btnChangeKyakuModel As System.Windows.Forms.Button
+    Friend WithEvents DetailInputView As GrapeCity.Win.MultiRow.GcMultiRow
+    Friend WithEvents Template1 As TemplateDetailInputView
+    Friend WithEvents txt依頼主 As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl依頼主NM As System.Windows.Forms.Label
+    Friend WithEvents lbl依頼主CD As System.Windows.Forms.Label
+    Friend WithEvents lbl客先担当者 As System.Windows.Forms.Label
+    Friend WithEvents txt客先担当者 As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl配送区分 As System.Windows.Forms.Label
+    Friend WithEvents lbl代引区分 As System.Windows.Forms.Label
+    Friend WithEvents cbo配送区分 As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo代引区分 As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl商品メモ As System.Windows.Forms.Label
+    Friend WithEvents lbl摘要 As System.Windows.Forms.Label
+    Friend WithEvents lblMemo As System.Windows.Forms.Label
+    Friend WithEvents lbl売価区分Nm As System.Windows.Forms.Label
+    Friend WithEvents cbo受注Tanto As System.Windows.Forms.ComboBox
+End Class
