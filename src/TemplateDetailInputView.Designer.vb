@@ -66,6 +66,7 @@ Partial Public Class TemplateDetailInputView
         Me.CornerHeaderCell1 = New GrapeCity.Win.MultiRow.CornerHeaderCell()
         Me.ColumnHeaderCell21 = New GrapeCity.Win.MultiRow.ColumnHeaderCell()
         Me.ColumnHeaderCell22 = New GrapeCity.Win.MultiRow.ColumnHeaderCell()
+        Me.ColumnHeaderCell23 = New GrapeCity.Win.MultiRow.ColumnHeaderCell()
         Me.RowHeaderCell1 = New GrapeCity.Win.MultiRow.RowHeaderCell()
         Me.Tyokuso = New GrapeCity.Win.MultiRow.ComboBoxCell()
         Me.Hacyu = New GrapeCity.Win.MultiRow.ComboBoxCell()
@@ -83,9 +84,10 @@ Partial Public Class TemplateDetailInputView
         Me.Kubn = New clsQFLA.IntegerTextBoxCell()
         Me.Hinban = New GrapeCity.Win.MultiRow.TextBoxCell()
         Me.Color = New GrapeCity.Win.MultiRow.TextBoxCell()
+        Me.SSize = New GrapeCity.Win.MultiRow.TextBoxCell()
         Me.SyohnNm = New GrapeCity.Win.MultiRow.TextBoxCell()
         Me.NokiDate = New clsQFLA.DateTextBoxCell()
-        Me.TaniName = New GrapeCity.Win.MultiRow.TextBoxCell()
+        Me.Tani = New GrapeCity.Win.MultiRow.TextBoxCell()
         Me.Jan = New clsQFLA.LongTextBoxCell()
         Me.StdUkin = New GrapeCity.Win.MultiRow.NumericUpDownCell()
         Me.Box = New GrapeCity.Win.MultiRow.NumericUpDownCell()
@@ -99,6 +101,7 @@ Partial Public Class TemplateDetailInputView
         Me.Row.Cells.Add(Me.Bumon)
         Me.Row.Cells.Add(Me.Hinban)
         Me.Row.Cells.Add(Me.Color)
+        Me.Row.Cells.Add(Me.SSize)
         Me.Row.Cells.Add(Me.ZKosu)
         Me.Row.Cells.Add(Me.SyohnNm)
         Me.Row.Cells.Add(Me.Irisuu)
@@ -114,7 +117,7 @@ Partial Public Class TemplateDetailInputView
         Me.Row.Cells.Add(Me.TaxKubn)
         Me.Row.Cells.Add(Me.TyokusoSitei)
         Me.Row.Cells.Add(Me.NokiDate)
-        Me.Row.Cells.Add(Me.TaniName)
+        Me.Row.Cells.Add(Me.Tani)
         Me.Row.Cells.Add(Me.Jan)
         Me.Row.Cells.Add(Me.StdUkin)
         Me.Row.Cells.Add(Me.Box)
@@ -149,6 +152,7 @@ Partial Public Class TemplateDetailInputView
         Me.ColumnHeaderSection1.Cells.Add(Me.CornerHeaderCell1)
         Me.ColumnHeaderSection1.Cells.Add(Me.ColumnHeaderCell21)
         Me.ColumnHeaderSection1.Cells.Add(Me.ColumnHeaderCell22)
+        Me.ColumnHeaderSection1.Cells.Add(Me.ColumnHeaderCell23)
         Me.ColumnHeaderSection1.Height = 42
         Me.ColumnHeaderSection1.Name = "ColumnHeaderSection1"
         Me.ColumnHeaderSection1.Width = 1140
@@ -203,7 +207,7 @@ Partial Public Class TemplateDetailInputView
         Me.ColumnHeaderCell5.Location = New System.Drawing.Point(280, 21)
         Me.ColumnHeaderCell5.Name = "ColumnHeaderCell5"
         Me.ColumnHeaderCell5.SelectionMode = GrapeCity.Win.MultiRow.MultiRowSelectionMode.None
-        Me.ColumnHeaderCell5.Size = New System.Drawing.Size(130, 21)
+        Me.ColumnHeaderCell5.Size = New System.Drawing.Size(65, 21)
         Me.ColumnHeaderCell5.Style = New GrapeCity.Win.MultiRow.NamedCellStyle("HeaderCellStyle1")
         Me.ColumnHeaderCell5.TabIndex = 4
         Me.ColumnHeaderCell5.Value = "カラー"
@@ -404,6 +408,17 @@ Partial Public Class TemplateDetailInputView
         Me.ColumnHeaderCell22.Style = New GrapeCity.Win.MultiRow.NamedCellStyle("HeaderCellStyle1")
         Me.ColumnHeaderCell22.TabIndex = 22
         Me.ColumnHeaderCell22.Value = "標準売価"
+        '
+        'ColumnHeaderCell23
+        '
+        Me.ColumnHeaderCell23.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.ColumnHeaderCell23.Location = New System.Drawing.Point(345, 21)
+        Me.ColumnHeaderCell23.Name = "ColumnHeaderCell23"
+        Me.ColumnHeaderCell23.SelectionMode = GrapeCity.Win.MultiRow.MultiRowSelectionMode.None
+        Me.ColumnHeaderCell23.Size = New System.Drawing.Size(65, 21)
+        Me.ColumnHeaderCell23.Style = New GrapeCity.Win.MultiRow.NamedCellStyle("HeaderCellStyle1")
+        Me.ColumnHeaderCell23.TabIndex = 23
+        Me.ColumnHeaderCell23.Value = "サイズ"
         '
         'RowHeaderCell1
         '
@@ -650,11 +665,23 @@ Partial Public Class TemplateDetailInputView
         Me.Color.MaxLength = 10
         Me.Color.Name = "Color"
         Me.Color.Selectable = False
-        Me.Color.Size = New System.Drawing.Size(130, 23)
+        Me.Color.Size = New System.Drawing.Size(65, 23)
         CellStyle12.ImeMode = System.Windows.Forms.ImeMode.On
         Me.Color.Style = CellStyle12
         Me.Color.TabIndex = 5
         Me.Color.TabStop = False
+        '
+        'SSize
+        '
+        Me.SSize.DataField = "SSize"
+        Me.SSize.HighlightText = True
+        Me.SSize.Location = New System.Drawing.Point(345, 23)
+        Me.SSize.MaxLength = 10
+        Me.SSize.Name = "SSize"
+        Me.SSize.Selectable = False
+        Me.SSize.Size = New System.Drawing.Size(65, 23)
+        Me.SSize.TabIndex = 35
+        Me.SSize.TabStop = False
         '
         'SyohnNm
         '
@@ -684,19 +711,19 @@ Partial Public Class TemplateDetailInputView
         Me.NokiDate.Style = CellStyle14
         Me.NokiDate.TabIndex = 16
         '
-        'TaniName
+        'Tani
         '
-        Me.TaniName.DataField = "TaniName"
-        Me.TaniName.HighlightText = True
-        Me.TaniName.Location = New System.Drawing.Point(730, 23)
-        Me.TaniName.MaxLength = 10
-        Me.TaniName.Name = "TaniName"
-        Me.TaniName.Selectable = False
-        Me.TaniName.Size = New System.Drawing.Size(90, 23)
+        Me.Tani.DataField = "TaniName"
+        Me.Tani.HighlightText = True
+        Me.Tani.Location = New System.Drawing.Point(730, 23)
+        Me.Tani.MaxLength = 10
+        Me.Tani.Name = "Tani"
+        Me.Tani.Selectable = False
+        Me.Tani.Size = New System.Drawing.Size(90, 23)
         CellStyle15.ImeMode = System.Windows.Forms.ImeMode.On
-        Me.TaniName.Style = CellStyle15
-        Me.TaniName.TabIndex = 14
-        Me.TaniName.TabStop = False
+        Me.Tani.Style = CellStyle15
+        Me.Tani.TabIndex = 14
+        Me.Tani.TabStop = False
         '
         'Jan
         '
@@ -842,6 +869,7 @@ Partial Public Class TemplateDetailInputView
     Private RowHeaderCell1 As GrapeCity.Win.MultiRow.RowHeaderCell
     Friend WithEvents Hinban As GrapeCity.Win.MultiRow.TextBoxCell
     Friend WithEvents Color As GrapeCity.Win.MultiRow.TextBoxCell
+    Friend WithEvents SSize As GrapeCity.Win.MultiRow.TextBoxCell
     Friend WithEvents ZKosu As GrapeCity.Win.MultiRow.NumericUpDownCell
     Friend WithEvents SyohnNm As GrapeCity.Win.MultiRow.TextBoxCell
     Friend WithEvents Irisuu As GrapeCity.Win.MultiRow.NumericUpDownCell
@@ -857,12 +885,13 @@ Partial Public Class TemplateDetailInputView
     Friend WithEvents TyokusoSitei As GrapeCity.Win.MultiRow.ComboBoxCell
     Friend WithEvents NokiDate As clsQFLA.DateTextBoxCell
     Private WithEvents ColumnHeaderCell21 As GrapeCity.Win.MultiRow.ColumnHeaderCell
-    Friend WithEvents TaniName As GrapeCity.Win.MultiRow.TextBoxCell
+    Friend WithEvents Tani As GrapeCity.Win.MultiRow.TextBoxCell
     Friend WithEvents Kubn As clsQFLA.IntegerTextBoxCell
     Friend WithEvents Jan As clsQFLA.LongTextBoxCell
     Friend WithEvents Bumon As clsQFLA.IntegerTextBoxCell
     Friend WithEvents StdUkin As GrapeCity.Win.MultiRow.NumericUpDownCell
     Private WithEvents ColumnHeaderCell22 As GrapeCity.Win.MultiRow.ColumnHeaderCell
+    Private WithEvents ColumnHeaderCell23 As GrapeCity.Win.MultiRow.ColumnHeaderCell
     Friend WithEvents Box As GrapeCity.Win.MultiRow.NumericUpDownCell
     Friend WithEvents Open1 As GrapeCity.Win.MultiRow.LabelCell
 End Class

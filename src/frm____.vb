@@ -77,17 +77,7 @@ Public Class frm受注履歴
     End Sub
 
     Private Async Function Search() As Task
-        Dim histories = New List(Of HistoryDto)
-
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180101, .JAN = "JAN", .TAXKUBN = 0})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180102, .JAN = "JAN", .TAXKUBN = 1})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180103, .JAN = "JAN", .TAXKUBN = 2})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180104, .JAN = "JAN", .TAXKUBN = 0})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180105, .JAN = "JAN", .TAXKUBN = 1})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180106, .JAN = "JAN", .TAXKUBN = 2})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180107, .JAN = "JAN", .TAXKUBN = 0})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180108, .JAN = "JAN", .TAXKUBN = 1})
-        histories.Add(New HistoryDto With {.J_CD = 0, .K_CD = 999, .S_DATE = 20180109, .JAN = "JAN", .TAXKUBN = 2})
+        Dim histories = New HistoryDao(_commDB).Find(_kyakuCd, modMyTool.fncCheck_CInt(txtSDate_F.Text), modMyTool.fncCheck_CInt(txtSDate_T.Text))
 
         Dim viewModels = histories.Select(Function(m) MapFrom(m)).ToList
         TemplateHistoryView1.DataSource = viewModels
