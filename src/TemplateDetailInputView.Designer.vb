@@ -438,7 +438,6 @@ Partial Public Class TemplateDetailInputView
         Me.Tyokuso.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Tyokuso.Location = New System.Drawing.Point(730, 0)
         Me.Tyokuso.Name = "Tyokuso"
-        Me.Tyokuso.Selectable = False
         Me.Tyokuso.Size = New System.Drawing.Size(90, 23)
         Me.Tyokuso.TabIndex = 13
         '
@@ -448,7 +447,6 @@ Partial Public Class TemplateDetailInputView
         Me.Hacyu.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Hacyu.Location = New System.Drawing.Point(820, 0)
         Me.Hacyu.Name = "Hacyu"
-        Me.Hacyu.Selectable = False
         Me.Hacyu.Size = New System.Drawing.Size(90, 23)
         Me.Hacyu.TabIndex = 15
         '
@@ -458,7 +456,6 @@ Partial Public Class TemplateDetailInputView
         Me.TaxKubn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.TaxKubn.Location = New System.Drawing.Point(1090, 0)
         Me.TaxKubn.Name = "TaxKubn"
-        Me.TaxKubn.Selectable = False
         Me.TaxKubn.Size = New System.Drawing.Size(50, 23)
         Me.TaxKubn.TabIndex = 18
         '
@@ -468,7 +465,6 @@ Partial Public Class TemplateDetailInputView
         Me.TyokusoSitei.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.TyokusoSitei.Location = New System.Drawing.Point(1010, 0)
         Me.TyokusoSitei.Name = "TyokusoSitei"
-        Me.TyokusoSitei.Selectable = False
         Me.TyokusoSitei.Size = New System.Drawing.Size(80, 23)
         Me.TyokusoSitei.TabIndex = 17
         '
@@ -479,7 +475,6 @@ Partial Public Class TemplateDetailInputView
         Me.Bumon.Location = New System.Drawing.Point(40, 23)
         Me.Bumon.MaxLength = 8
         Me.Bumon.Name = "Bumon"
-        Me.Bumon.Selectable = False
         Me.Bumon.Size = New System.Drawing.Size(80, 23)
         CellStyle2.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleRight
         Me.Bumon.Style = CellStyle2
@@ -532,7 +527,6 @@ Partial Public Class TemplateDetailInputView
         Me.Kosu.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
         Me.Kosu.Minimum = New Decimal(New Integer() {999999999, 0, 0, -2147483648})
         Me.Kosu.Name = "Kosu"
-        Me.Kosu.Selectable = False
         Me.Kosu.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.NotShown
         Me.Kosu.ShowSpinButtonInEditState = False
         Me.Kosu.Size = New System.Drawing.Size(80, 23)
@@ -552,7 +546,6 @@ Partial Public Class TemplateDetailInputView
         Me.Kakeritu.Maximum = New Decimal(New Integer() {99999, 0, 0, 131072})
         Me.Kakeritu.Minimum = New Decimal(New Integer() {99999, 0, 0, -2147352576})
         Me.Kakeritu.Name = "Kakeritu"
-        Me.Kakeritu.Selectable = False
         Me.Kakeritu.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.NotShown
         Me.Kakeritu.ShowSpinButtonInEditState = False
         Me.Kakeritu.Size = New System.Drawing.Size(50, 23)
@@ -568,7 +561,6 @@ Partial Public Class TemplateDetailInputView
         Me.Teika.InterceptArrowKeys = False
         Me.Teika.Location = New System.Drawing.Point(650, 23)
         Me.Teika.Name = "Teika"
-        Me.Teika.Selectable = False
         Me.Teika.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.NotShown
         Me.Teika.ShowSpinButtonInEditState = False
         Me.Teika.Size = New System.Drawing.Size(80, 23)
@@ -588,7 +580,6 @@ Partial Public Class TemplateDetailInputView
         Me.Urkin.Maximum = New Decimal(New Integer() {1215752191, 23, 0, 131072})
         Me.Urkin.Minimum = New Decimal(New Integer() {1215752191, 23, 0, -2147352576})
         Me.Urkin.Name = "Urkin"
-        Me.Urkin.Selectable = False
         Me.Urkin.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.NotShown
         Me.Urkin.ShowSpinButtonInEditState = False
         Me.Urkin.Size = New System.Drawing.Size(80, 23)
@@ -652,7 +643,6 @@ Partial Public Class TemplateDetailInputView
         Me.Hinban.HighlightText = True
         Me.Hinban.Location = New System.Drawing.Point(120, 23)
         Me.Hinban.Name = "Hinban"
-        Me.Hinban.Selectable = False
         Me.Hinban.Size = New System.Drawing.Size(160, 23)
         Me.Hinban.TabIndex = 3
         Me.Hinban.TabStop = False
@@ -690,7 +680,6 @@ Partial Public Class TemplateDetailInputView
         Me.SyohnNm.Location = New System.Drawing.Point(190, 0)
         Me.SyohnNm.MaxLength = 60
         Me.SyohnNm.Name = "SyohnNm"
-        Me.SyohnNm.Selectable = False
         Me.SyohnNm.Size = New System.Drawing.Size(330, 23)
         CellStyle13.ImeMode = System.Windows.Forms.ImeMode.On
         Me.SyohnNm.Style = CellStyle13
@@ -704,7 +693,6 @@ Partial Public Class TemplateDetailInputView
         Me.NokiDate.Location = New System.Drawing.Point(910, 0)
         Me.NokiDate.MaxLength = 8
         Me.NokiDate.Name = "NokiDate"
-        Me.NokiDate.Selectable = False
         Me.NokiDate.Size = New System.Drawing.Size(100, 23)
         CellStyle14.Format = "0000/00/00"
         CellStyle14.TextAlign = GrapeCity.Win.MultiRow.MultiRowContentAlignment.MiddleCenter
@@ -765,7 +753,6 @@ Partial Public Class TemplateDetailInputView
         Me.Box.Maximum = New Decimal(New Integer() {999999999, 0, 0, 0})
         Me.Box.Minimum = New Decimal(New Integer() {999999999, 0, 0, -2147483648})
         Me.Box.Name = "Box"
-        Me.Box.Selectable = False
         Me.Box.ShowSpinButton = GrapeCity.Win.MultiRow.CellButtonVisibility.NotShown
         Me.Box.ShowSpinButtonInEditState = False
         Me.Box.Size = New System.Drawing.Size(80, 23)
