@@ -146,11 +146,11 @@ Partial Public Class frmH1401QF
 						.decURKINS = inputRow.Urkin
 				End Select
 
-				' Return lines use -1 as the multiplier whatever their quantity, so a 500 return
-				' line totals -500. Other lines multiply by quantity.
+				' Return and discount lines use -1 as the multiplier whatever their quantity, so a
+				' 500 discount line totals -500, as on the screen. Other lines multiply by quantity.
 				Dim plusMinusSign As Decimal
 				Select Case .MeisaiKubn
-					Case clsQFLA.MeisaiKubn.返品
+					Case clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.値引
 						plusMinusSign = -1
 					Case clsQFLA.MeisaiKubn.割振ヘッダー
 						plusMinusSign = .decKOSU

@@ -1,0 +1,28 @@
+Public Class GridTests
+    <Fact>
+    Public Sub TypedQuantityReachesTheLineAndEnterMovesToTheNextSelectableCell()
+        TestData.ResetMasters()
+        Dim frm = TestDb.StartForm()
+        Try
+            HeaderInput.NewSlip(frm, 100)
+            Dim tpl = frm.Template1
+            GridInput.TypeCell(frm, 0, tpl.Kubn.CellIndex, "1")
+            Assert.Equal(tpl.Jan.CellIndex, frm.DetailInputView.CurrentCellPosition.CellIndex)
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000011")
+            GridInput.TypeCell(frm, 0, tpl.Kosu.CellIndex, "3")
+
+            Dim line = DirectCast(frm.DetailInputView.Rows(0).DataBoundItem, DetailInputViewModel)
+            Assert.Equal(3D, line.Kosu)
+            Assert.Equal(3000D, line.Urkei)
+            Assert.Equal(0, frm.DetailInputView.CurrentCellPosition.RowIndex)
+            Assert.True(frm.DetailInputView.CurrentCellPosition.CellIndex <> tpl.Kosu.CellIndex)
+
+            ' an unknown line type keeps the cell with the footer message
+            GridInput.TypeCell(frm, 1, tpl.Kubn.CellIndex, "7")
+            Assert.Equal(New GrapeCity.Win.MultiRow.CellPosition(1, tpl.Kubn.CellIndex), frm.DetailInputView.CurrentCellPosition)
+            Assert.Equal("区分の入力が無効です。", frm.CntFP.mcntFPstrMsg)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+End Class
