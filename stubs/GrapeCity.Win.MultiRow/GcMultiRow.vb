@@ -321,6 +321,8 @@ Namespace GrapeCity.Win.MultiRow
                     End Try
                 End If
                 p.SetValue(_list(row), value)
+                ' a committed cell is an item change of the bound list, as with a binding source
+                _list.GetType().GetMethod("ResetItem")?.Invoke(_list, {row})
             End If
             InvalidateRow(row)
         End Sub

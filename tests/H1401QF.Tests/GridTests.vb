@@ -14,6 +14,7 @@ Public Class GridTests
             Dim line = DirectCast(frm.DetailInputView.Rows(0).DataBoundItem, DetailInputViewModel)
             Assert.Equal(3D, line.Kosu)
             Assert.Equal(3000D, line.Urkei)
+            Assert.Equal("1,200", frm.lblTarari.Text)
             Assert.Equal(0, frm.DetailInputView.CurrentCellPosition.RowIndex)
             Assert.True(frm.DetailInputView.CurrentCellPosition.CellIndex <> tpl.Kosu.CellIndex)
 
