@@ -52,11 +52,14 @@ Namespace clsQFLA
             Return New JucyuDenp(sdate, tenpo, seqNo, New JucyuDetailList(Query(Of JucyuDetail)(_commDB, sql, _kaisya, sdate, tenpo, seqNo)))
         End Function
 
-        ''' <summary>伝票番号 denp の削除されていない伝票（受注日・店舗・連番と伝票番号だけ）。</summary>
+        ''' <summary>
+        ''' 伝票番号 denp の伝票（受注日・店舗・連番と伝票番号だけ）。明細が全て削除された伝票も含む:
+        ''' その伝票は GetData が明細なしで返し、呼び出し側が「明細行はありません」で断る。
+        ''' </summary>
         Public Function GetDenpList(denp As Long) As IEnumerable(Of JucyuDenp)
             Dim keys = Query(Of JucyuDetail)(_commDB,
                 "SELECT DISTINCT S_DATE, TENPO, SEQ FROM JYTZM" &
-                " WHERE KAISYA = @p0 AND DENP = @p1 AND DELDATE = 0 ORDER BY S_DATE, TENPO, SEQ", _kaisya, denp)
+                " WHERE KAISYA = @p0 AND DENP = @p1 ORDER BY S_DATE, TENPO, SEQ", _kaisya, denp)
             Return keys.Select(Function(k) New JucyuDenp With {.SDate = k.intS_DATE, .Tenpo = k.intTENPO, .SeqNo = k.intSEQ, .Denp = denp}).ToList()
         End Function
 
