@@ -585,6 +585,7 @@ Partial Public Class frmH1401QF
                         strERR = "パスワードが違います。担当者入力できません"
                         MessageBox.Show(strERR, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         mblnERR_On = True
+                        CntHP.mcntHP_NAME(8) = glngIni担当者.ToString
 
                         Call fnc検索ByMasterGet(intCD消費税, Nothing)
                     End If
