@@ -7,7 +7,7 @@ Public Class LookupTests
         Try
             Dim passwords As New Queue(Of String)({"9999", "1234"})
             Dim lookups = 0
-            Using answers As New EachShowingAnswerer(
+            Using answers As New DialogAnswerer(
                 Sub(f)
                     If TypeOf f Is FrmMs_Get.mFrmMs_Get Then
                         lookups += 1
@@ -39,7 +39,7 @@ Public Class LookupTests
         Dim frm = TestDb.StartForm()
         Try
             Dim lookups = 0
-            Using New EachShowingAnswerer(
+            Using New DialogAnswerer(
                 Sub(f)
                     If TypeOf f Is FrmMs_Get.mFrmMs_Get Then
                         lookups += 1
@@ -95,34 +95,3 @@ Public Module DialogControls
         Find(Of Button)(f, "OK").PerformClick()
     End Sub
 End Module
-
-''' <summary>
-''' Like DialogAnswerer, but answers a form each time it is shown: the program keeps its master
-''' lookup and password dialogs and shows the same ones again.
-''' </summary>
-Public Class EachShowingAnswerer
-    Implements IDisposable
-    Private ReadOnly _timer As New Timer With {.Interval = 50}
-    Private ReadOnly _open As New HashSet(Of Form)
-    ''' <summary>The texts of the message boxes answered, in order.</summary>
-    Public ReadOnly Messages As New List(Of String)
-
-    Public Sub New(answer As Action(Of Form))
-        AddHandler _timer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If f.Modal AndAlso f.Visible AndAlso _open.Add(f) Then
-                        AddHandler f.VisibleChanged, Sub() If Not f.Visible Then _open.Remove(f)
-                        Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                        If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
-                        answer(f)
-                    End If
-                Next
-            End Sub
-        _timer.Start()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        _timer.Dispose()
-    End Sub
-End Class

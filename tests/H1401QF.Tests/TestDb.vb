@@ -50,7 +50,8 @@ End Module
 
 ''' <summary>
 ''' Answers the modal dialogs the program opens while a test drives it: each modal form (message
-''' boxes included) is handed once to the test's answer, which closes it.
+''' boxes included) is handed to the test's answer, which closes it, each time it is shown (the
+''' program shows its lookup and password dialogs again and again).
 ''' </summary>
 Public Class DialogAnswerer
     Implements IDisposable
@@ -64,6 +65,7 @@ Public Class DialogAnswerer
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     If f.Modal AndAlso f.Visible AndAlso _seen.Add(f) Then
+                        AddHandler f.VisibleChanged, Sub() If Not f.Visible Then _seen.Remove(f)
                         Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                         If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
                         answer(f)
