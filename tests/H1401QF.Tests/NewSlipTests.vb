@@ -21,6 +21,8 @@ Public Class NewSlipTests
             GridInput.TypeCell(frm, 1, tpl.Kosu.CellIndex, "1")
             GridInput.TypeCell(frm, 2, tpl.Kubn.CellIndex, "4")
             GridInput.TypeCell(frm, 2, tpl.Urkin.CellIndex, "500")
+            GridInput.TypeCell(frm, 3, tpl.Kubn.CellIndex, "9")
+            GridInput.TypeCell(frm, 3, tpl.SyohnNm.CellIndex, "gift wrap")
             Assert.Equal("5,500", frm.lblTURkei.Text)
             Assert.Equal("550", frm.lblTtax.Text)
             Assert.Equal("6,050", frm.lblTotal.Text)
@@ -30,8 +32,9 @@ Public Class NewSlipTests
                 frm.CntFP.cntFkey_Down_Chk(12)
             End Using
 
-            Dim rows = Lines("SELECT GYO, MEISAIKUBN, JAN, KOSU, URKEN, URKES, KEI, ZEI, KYAKU FROM JYTZM ORDER BY GYO")
-            Assert.Equal(3, rows.Rows.Count)
+            Dim rows = Lines("SELECT GYO, MEISAIKUBN, JAN, KOSU, URKEN, URKES, KEI, ZEI, KYAKU, MEMO1 FROM JYTZM ORDER BY GYO")
+            Assert.Equal(4, rows.Rows.Count)
+            Assert.Equal("gift wrap", rows.Rows(3)("MEMO1"))
             Assert.Equal(3000D, CDec(rows.Rows(0)("URKEN")))
             Assert.Equal(-500D, CDec(rows.Rows(2)("URKEN")))
             Assert.Equal(5500D, rows.AsEnumerable().Sum(Function(r) r.Field(Of Decimal)("URKEN")))
