@@ -116,14 +116,14 @@ Public Class frm受注履歴
                 Case Keys.Enter, Keys.Up, Keys.Down
                     e.Handled = True        'こうしないと２度おちする
 
-                    ' 38 is Keys.Up. Enter and Down move forward with Tab, and Up moves back with
-                    ' Shift+Tab.
+                    ' 38 is Keys.Up. Enter and Down move to the next field in tab order, and Up
+                    ' moves back to the previous one.
                     If e.KeyCode <> 38 Then
                         '下キー
-                        SendKeys.Send("{TAB}")
+                        Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
                     Else
                         '上キー
-                        SendKeys.Send("+{TAB}")
+                        Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
                     End If
 
             End Select
