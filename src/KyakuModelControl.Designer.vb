@@ -334,7 +334,7 @@ Partial Class KyakuModelControl
         'KyakuModelControl
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.Controls.Add(Me.IrkmfCd)
         Me.Controls.Add(Me.Cd)
         Me.Controls.Add(Me.Label6)
