@@ -144,8 +144,7 @@ Partial Class frm受注履歴
         '
         'cntFP
         '
-        Me.cntFP.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cntFP.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.cntFP.Location = New System.Drawing.Point(0, 628)
         Me.cntFP.Name = "cntFP"
         Me.cntFP.Size = New System.Drawing.Size(796, 100)
