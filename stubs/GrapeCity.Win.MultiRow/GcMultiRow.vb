@@ -27,6 +27,8 @@ Namespace GrapeCity.Win.MultiRow
         Private _tabOrder As Integer() = {}      ' cell indexes by TabIndex, then index
         Private _displayOrder As Integer() = {}  ' cell indexes by place in the template
         Private _rowHeader As RowHeaderCell
+        ''' <summary>How much the form's auto-scaling widened the grid; cell widths follow it.</summary>
+        Private _scaleX As Single = 1
         Private _dataSource As Object
         Private _list As IList = New ArrayList()
         Private _states As New List(Of RowState)
@@ -179,7 +181,7 @@ Namespace GrapeCity.Win.MultiRow
                 Next
                 Dim column As New DataGridViewTextBoxColumn With {
                     .Name = cell.Name, .SortMode = DataGridViewColumnSortMode.NotSortable, .ReadOnly = True,
-                    .Width = width, .DefaultCellStyle = _styles(i),
+                    .Width = CInt(width * _scaleX), .DefaultCellStyle = _styles(i),
                     .Visible = Not TypeOf cell Is HeaderCell AndAlso _spot(i) = i}
                 Dim header = HeaderFor(cell)
                 If header IsNot Nothing Then
@@ -191,7 +193,7 @@ Namespace GrapeCity.Win.MultiRow
                 If TypeOf cell Is RowHeaderCell AndAlso _rowHeader Is Nothing Then
                     _rowHeader = DirectCast(cell, RowHeaderCell)
                     _view.RowHeadersVisible = True
-                    _view.RowHeadersWidth = Math.Max(4, cell.Size.Width)
+                    _view.RowHeadersWidth = Math.Max(4, CInt(cell.Size.Width * _scaleX))
                     _view.RowHeadersDefaultCellStyle = _styles(i)
                 End If
                 _view.Columns.Add(column)
@@ -568,6 +570,16 @@ Namespace GrapeCity.Win.MultiRow
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
             If _editor IsNot Nothing Then _editor.Focus() Else _view.Focus()
+        End Sub
+
+        Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            If factor.Width = 1 Then Return
+            _scaleX *= factor.Width
+            For Each column As DataGridViewColumn In _view.Columns
+                column.Width = CInt(column.Width * factor.Width)
+            Next
+            If _view.RowHeadersVisible Then _view.RowHeadersWidth = CInt(_view.RowHeadersWidth * factor.Width)
         End Sub
 
         ''' <summary>Leaving the grid commits the cell being edited, unless its validation cancels.</summary>
