@@ -573,6 +573,15 @@ Namespace GrapeCity.Win.MultiRow
             MyBase.OnValidating(e)
             If Not EndEditCore(True, False) Then e.Cancel = True
         End Sub
+
+        ''' <summary>
+        ''' The form comes back from a modal dialog (it is enabled again): the cell being edited gets the
+        ''' focus back if it was the form's active control, as it does on Windows.
+        ''' </summary>
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            If Enabled AndAlso _editor IsNot Nothing AndAlso Not _editor.ContainsFocus AndAlso FindForm()?.ActiveControl Is _editor Then _editor.Focus()
+        End Sub
 #End Region
 
 #Region "Editing"
