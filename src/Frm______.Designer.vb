@@ -397,6 +397,7 @@ Partial Class Frm予約商品検索
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(920, 573)
         Me.ControlBox = False
+        Me.Controls.Add(Me.CntFP)
         Me.Controls.Add(Me.dgvYSYO)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.TxtSDATE)
@@ -408,7 +409,6 @@ Partial Class Frm予約商品検索
         Me.Controls.Add(Me.TxtCD)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.CntFP)
         Me.KeyPreview = True
         Me.Name = "Frm予約商品検索"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
