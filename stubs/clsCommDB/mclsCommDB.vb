@@ -3,6 +3,7 @@
 ' reached through MySqlConnector, stands in for the company's Oracle server.
 Imports System.IO
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports MySqlConnector
 
 Namespace clsCommDB
@@ -124,27 +125,40 @@ Namespace clsCommDB
         End Sub
 
         ''' <summary>
-        ''' Runs the query and maps each row to a T: every column goes to the property or field of
-        ''' the same name (case ignored).
+        ''' Runs the query and maps each row to a T: every column goes to the property or field of the
+        ''' same name, or to the field whose name is the column's with a type prefix (mstrNM for NM);
+        ''' case is ignored and other columns are dropped. T may be a class or a structure.
         ''' </summary>
         Public Function ExecuteQuery(Of T)(sql As String, ParamArray args() As Object) As IEnumerable(Of T)
+            Dim members As New Dictionary(Of String, MemberInfo)(StringComparer.OrdinalIgnoreCase)
+            For Each m In GetType(T).GetMembers(BindingFlags.Public Or BindingFlags.Instance)
+                If TypeOf m Is FieldInfo OrElse TypeOf m Is PropertyInfo Then
+                    members(Regex.Replace(m.Name, "^m?(int|lng|dec|str)", "")) = m
+                    members(m.Name) = m
+                End If
+            Next
             Dim result As New List(Of T)
-            Const flags = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Using cmd = NewCommand(sql, args), reader = cmd.ExecuteReader()
                 While reader.Read()
-                    Dim item As Object = Activator.CreateInstance(GetType(T))
+                    ' a structure is kept boxed in a ValueType variable, which Visual Basic does not copy
+                    Dim item As ValueType = Nothing, obj As Object = Activator.CreateInstance(GetType(T))
+                    If GetType(T).IsValueType Then item = DirectCast(obj, ValueType) : obj = Nothing
                     For i = 0 To reader.FieldCount - 1
-                        If reader.IsDBNull(i) Then Continue For
-                        Dim name = reader.GetName(i)
-                        Dim prop = GetType(T).GetProperty(name, flags)
-                        If prop IsNot Nothing Then
-                            prop.SetValue(item, Convert.ChangeType(reader.GetValue(i), prop.PropertyType))
-                            Continue For
+                        Dim m As MemberInfo = Nothing
+                        If reader.IsDBNull(i) OrElse Not members.TryGetValue(reader.GetName(i), m) Then Continue For
+                        Dim type = If(TypeOf m Is FieldInfo, DirectCast(m, FieldInfo).FieldType, DirectCast(m, PropertyInfo).PropertyType)
+                        Dim v = reader.GetValue(i)
+                        v = If(type.IsEnum, [Enum].ToObject(type, v), Convert.ChangeType(v, type))
+                        Dim fld = TryCast(m, FieldInfo), prop = TryCast(m, PropertyInfo)
+                        If item IsNot Nothing Then
+                            If fld IsNot Nothing Then fld.SetValue(item, v) Else prop.SetValue(item, v)
+                        ElseIf fld IsNot Nothing Then
+                            fld.SetValue(obj, v)
+                        Else
+                            prop.SetValue(obj, v)
                         End If
-                        Dim fld = GetType(T).GetField(name, flags)
-                        If fld IsNot Nothing Then fld.SetValue(item, Convert.ChangeType(reader.GetValue(i), fld.FieldType))
                     Next
-                    result.Add(DirectCast(item, T))
+                    result.Add(DirectCast(If(CObj(item), obj), T))
                 End While
             End Using
             Return result

@@ -17,33 +17,9 @@ Namespace clsQFLA
             Return Regex.Replace(fieldName, "^m?(int|lng|dec|str)", "")
         End Function
 
-        ''' <summary>
-        ''' 各行を T に写す。列は同名のフィールド、または型の接頭辞を除くと同名になるフィールドへ（大文字小文字は問わず、
-        ''' 合わない列は捨てる）。構造体と列挙のフィールドにも使える。clsCommDB.ExecuteQuery は行を Object の変数に
-        ''' 持つので、構造体は VB が引数に渡すたびに複製してフィールドが埋まらない。ここでは構造体を ValueType の変数に持つ。
-        ''' </summary>
-        Friend Function Query(Of T As New)(commDB As clsCommDB.mclsCommDB, sql As String, ParamArray args() As Object) As List(Of T)
-            Dim fields As New Dictionary(Of String, FieldInfo)(StringComparer.OrdinalIgnoreCase)
-            For Each f In GetType(T).GetFields(BindingFlags.Public Or BindingFlags.Instance)
-                fields(ColumnOf(f.Name)) = f
-                fields(f.Name) = f
-            Next
-            Dim result As New List(Of T)
-            Using cmd = commDB.NewCommand(sql, args), reader = cmd.ExecuteReader()
-                While reader.Read()
-                    Dim item As Object = New T
-                    Dim box = TryCast(item, ValueType)
-                    For i = 0 To reader.FieldCount - 1
-                        Dim f As FieldInfo = Nothing
-                        If reader.IsDBNull(i) OrElse Not fields.TryGetValue(reader.GetName(i), f) Then Continue For
-                        Dim v = reader.GetValue(i)
-                        v = If(f.FieldType.IsEnum, [Enum].ToObject(f.FieldType, v), Convert.ChangeType(v, f.FieldType))
-                        If box Is Nothing Then f.SetValue(item, v) Else f.SetValue(box, v)
-                    Next
-                    result.Add(If(box Is Nothing, DirectCast(item, T), DirectCast(CObj(box), T)))
-                End While
-            End Using
-            Return result
+        ''' <summary>各行を T に写す（列は同名か、型の接頭辞を除くと同名になるフィールドへ）。</summary>
+        Friend Function Query(Of T)(commDB As clsCommDB.mclsCommDB, sql As String, ParamArray args() As Object) As List(Of T)
+            Return commDB.ExecuteQuery(Of T)(sql, args).ToList()
         End Function
 
         ''' <summary>先頭の 1 件、無ければ Nothing。</summary>
