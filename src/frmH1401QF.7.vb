@@ -218,8 +218,8 @@ Partial Public Class frmH1401QF
 			' 97 to 96.
 			Dim sabun As Integer = calculator.IncludingTax - sumNonussrKenSei
 			' Passes over the lines repeatedly, by descending amount, moving 1 per line per pass
-			' until the rounded shares add up to the slip tax.
-			Do While (sabun <> 0)
+			' until the rounded shares add up to the slip tax, or at once when no line takes a share.
+			Do While (sabun <> 0 AndAlso calcedKenSei.Count > 0)
 				For Each meisaiData As clsQFLA.JucyuDetail In calcedKenSei
 					If sabun > 0 Then
 						meisaiData.decURKEN -= 1
@@ -257,7 +257,7 @@ Partial Public Class frmH1401QF
 			calcedKenSei = calcedKenSei.OrderByDescending(Function(a) a.decURKES).ToList()
 
 			Dim sabun As Integer = calculator.ExcludingTax - sumSussrKenSei
-			Do While (sabun <> 0)
+			Do While (sabun <> 0 AndAlso calcedKenSei.Count > 0)
 				For Each meisaiData As clsQFLA.JucyuDetail In calcedKenSei
 					If sabun > 0 Then
 						meisaiData.decURKES += 1

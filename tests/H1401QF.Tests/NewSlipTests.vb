@@ -47,6 +47,42 @@ Public Class NewSlipTests
     End Sub
 
     <Fact>
+    Public Sub SlipWithOnlyAFreightLineAndAMemoIsStoredWithTheFooterTotals()
+        TestData.ResetMasters()
+        Dim frm = TestDb.StartForm()
+        Try
+            HeaderInput.NewSlip(frm, 100)
+            Dim tpl = frm.Template1
+            GridInput.TypeCell(frm, 0, tpl.Kubn.CellIndex, "9")
+            GridInput.TypeCell(frm, 0, tpl.SyohnNm.CellIndex, "DELIVER BY NOON")
+            GridInput.TypeCell(frm, 1, tpl.Kubn.CellIndex, "5")
+            GridInput.TypeCell(frm, 1, tpl.Kosu.CellIndex, "1")
+            GridInput.TypeCell(frm, 1, tpl.Urkin.CellIndex, "800")
+            Assert.Equal({"800", "80", "880"}, {frm.lblTURkei.Text, frm.lblTtax.Text, frm.lblTotal.Text})
+
+            Dim copiesAsked = False
+            Using answers As New DialogAnswerer(
+                Sub(f)
+                    copiesAsked = copiesAsked OrElse TypeOf f Is Frm印刷枚数指定
+                    f.DialogResult = If(copiesAsked, DialogResult.Cancel, DialogResult.Yes)
+                End Sub)
+                TestDb.WithinSeconds(20, Sub() frm.CntFP.cntFkey_Down_Chk(12))
+                Assert.Contains("新規登録処理を実行", Assert.Single(answers.Messages))
+            End Using
+            Assert.True(copiesAsked)
+
+            Dim rows = Lines("SELECT MEISAIKUBN, BUMON, URKEN, KEI, ZEI, MEMO1 FROM JYTZM ORDER BY GYO")
+            Assert.Equal(2, rows.Rows.Count)
+            Assert.Equal("DELIVER BY NOON", rows.Rows(0)("MEMO1"))
+            Assert.Equal({91D, 800D, 800D, 80D}, {CDec(rows.Rows(1)("BUMON")), CDec(rows.Rows(1)("URKEN")), CDec(rows.Rows(1)("KEI")), CDec(rows.Rows(1)("ZEI"))})
+            Assert.Matches("伝票番号 : +\d+ を新規登録しました。", frm.CntFP.mcntFPstrMsg)
+            Assert.Equal(0, frm.DetailInputView.RowCount)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PriceTableOverridesTheMasterAndAmountsRoundByTheSetMode()
         TestData.ResetMasters()
         TestDb.Reset({}, "INSERT INTO SYRITU (KAISYA, JAN, BAIKAKUBN, UKIN, UKINS, RITU) VALUES (1, 4901000000011, 1, 900, 990, 0), (1, 4901000000035, 1, 0, 0, 80)")

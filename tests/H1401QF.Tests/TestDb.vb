@@ -38,6 +38,19 @@ Public Module TestDb
         Return frm
     End Function
 
+    ''' <summary>Runs body on this thread and fails it when it has not ended within the seconds.</summary>
+    Public Sub WithinSeconds(seconds As Integer, body As Action)
+        Dim worker = Threading.Thread.CurrentThread
+        Using New Threading.Timer(Sub(s) worker.Abort(), Nothing, seconds * 1000, Threading.Timeout.Infinite)
+            Try
+                body()
+            Catch ex As Threading.ThreadAbortException
+                Threading.Thread.ResetAbort()
+                Throw New TimeoutException($"did not end within {seconds} s")
+            End Try
+        End Using
+    End Sub
+
     Public Sub Pump(Optional done As Func(Of Boolean) = Nothing, Optional seconds As Integer = 10)
         Dim until = Now.AddSeconds(seconds)
         Do
