@@ -531,8 +531,8 @@ Partial Public Class frmH1401QF
     End Sub
 
     ''' <summary>
-    ''' The width added while the list is open is taken off again in DropDownClosed, so the two
-    ''' handlers must stay paired.
+    ''' The width added while the list is open is taken off again in DropDownClosed, only while
+    ''' it is there: Mono raises DropDownClosed twice when an item is clicked.
     ''' </summary>
     Private Sub cboTenpo_DropDown(sender As Object, e As EventArgs) Handles cboTenpo.DropDown
         Dim agp As ComboBox = cboTenpo
@@ -544,7 +544,7 @@ Partial Public Class frmH1401QF
 
     Private Sub cboTenpo_DropDownClosed(sender As Object, e As EventArgs) Handles cboTenpo.DropDownClosed
         Dim agp As ComboBox = cboTenpo
-        agp.Width -= lblTenpoNM.Width
+        If agp.Width > lblTenpoNM.Width Then agp.Width -= lblTenpoNM.Width
 
         SelectNextControl(txtTenpo, True, True, True, True)
     End Sub
@@ -566,7 +566,7 @@ Partial Public Class frmH1401QF
 
     Private Sub cboTanto_DropDownClosed(sender As Object, e As EventArgs) Handles cboTanto.DropDownClosed
         Dim agp As ComboBox = cboTanto
-        agp.Width -= lblTantoNM.Width
+        If agp.Width > lblTantoNM.Width Then agp.Width -= lblTantoNM.Width
 
         SelectNextControl(txtTanto, True, True, True, True)
     End Sub
@@ -585,7 +585,7 @@ Partial Public Class frmH1401QF
     End Sub
     Private Sub cbo受注Tanto_DropDownClosed(sender As Object, e As EventArgs) Handles cbo受注Tanto.DropDownClosed
         Dim agp As ComboBox = cbo受注Tanto
-        agp.Width -= lbl受注TantoNM.Width
+        If agp.Width > lbl受注TantoNM.Width Then agp.Width -= lbl受注TantoNM.Width
 
         SelectNextControl(txt受注Tanto, True, True, True, True)
     End Sub

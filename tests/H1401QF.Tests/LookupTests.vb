@@ -74,6 +74,29 @@ Public Class LookupTests
             frm.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ComboPicksReachTheHeaderAndTheCombosKeepTheirWidthWhenClosedTwice()
+        TestData.ResetMasters()
+        Dim frm = TestDb.StartForm()
+        Try
+            For Each pair In {(frm.cboTenpo, frm.lblTenpoNM), (frm.cboTanto, frm.lblTantoNM), (frm.cbo受注Tanto, frm.lbl受注TantoNM)}
+                Dim combo = pair.Item1, width = combo.Width
+                For Each index In {1, 0}
+                    ' Mono raises DropDownClosed once as the focus moves on and again as the click closes the list
+                    HeaderInput.Raise(combo, "OnDropDown", EventArgs.Empty)
+                    combo.SelectedIndex = index
+                    HeaderInput.Raise(combo, "OnSelectionChangeCommitted", EventArgs.Empty)
+                    HeaderInput.Raise(combo, "OnDropDownClosed", EventArgs.Empty)
+                    HeaderInput.Raise(combo, "OnDropDownClosed", EventArgs.Empty)
+                    Assert.Equal(DirectCast(combo.DataSource, DataTable).Rows(index)("NM"), pair.Item2.Text)
+                    Assert.Equal(width, combo.Width)
+                Next
+            Next
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>Finding and using the controls of the dialogs the program opens.</summary>

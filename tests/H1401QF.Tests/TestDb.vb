@@ -127,8 +127,8 @@ End Module
 
 ''' <summary>Header entry as a user makes it: text typed, the field left, Enter on the slip number.</summary>
 Public Module HeaderInput
-    Private Sub Raise(ctrl As Control, name As String, e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, {e})
+    Public Sub Raise(ctrl As Control, name As String, e As EventArgs)
+        ctrl.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, {e})
         Application.DoEvents()
     End Sub
 
