@@ -53,9 +53,9 @@ Public Class Frm印刷枚数指定
                 e.Handled = True
 
                 If (e.KeyCode = Keys.Up) Then
-                    Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+                    SendKeys.Send("+{TAB}")
                 Else
-                    Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+                    SendKeys.Send("{TAB}")
                 End If
                 '   ↑↓Enter------------------------------------------------------------END 20200826
             Case Else

@@ -116,14 +116,14 @@ Public Class frm受注履歴
                 Case Keys.Enter, Keys.Up, Keys.Down
                     e.Handled = True        'こうしないと２度おちする
 
-                    ' 38 is Keys.Up. Enter and Down move to the next field in tab order, and Up
-                    ' moves back to the previous one.
+                    ' 38 is Keys.Up. Enter and Down move forward with Tab, and Up moves back with
+                    ' Shift+Tab.
                     If e.KeyCode <> 38 Then
                         '下キー
-                        Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+                        SendKeys.Send("{TAB}")
                     Else
                         '上キー
-                        Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+                        SendKeys.Send("+{TAB}")
                     End If
 
             End Select

@@ -172,15 +172,10 @@ Public Class frm納品先依頼主変更
 
             Case Keys.Up, Keys.Down, Keys.Return
                 ' Handled keeps the focused control from also acting on the key. Up moves focus
-                ' back, while Down and Return move it forward: within the customer control that
-                ' holds it first, then on to the other control.
+                ' back (Shift+Tab), while Down and Return move it forward.
                 e.Handled = True
 
-                Dim forward As Boolean = (e.KeyCode <> Keys.Up)
-                Dim kyakuCtrl = TryCast(Me.ActiveControl, ContainerControl)
-                If kyakuCtrl Is Nothing OrElse Not kyakuCtrl.SelectNextControl(kyakuCtrl.ActiveControl, forward, True, True, False) Then
-                    Me.SelectNextControl(Me.ActiveControl, forward, True, True, True)
-                End If
+                If (e.KeyCode <> Keys.Up) Then SendKeys.Send("{TAB}") Else SendKeys.Send("+{TAB}")
         End Select
 
         MyBase.OnKeyDown(e)

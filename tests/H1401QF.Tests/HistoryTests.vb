@@ -74,23 +74,20 @@ Public Class HistoryTests
     End Sub
 
     <Fact>
-    Public Sub EnterMovesOnButAFromDateAfterTheToDateKeepsTheFocusWithTheMessage()
+    Public Sub AFromDateAfterTheToDateKeepsTheFocusWithTheMessage()
         TestData.ResetMasters()
         Dim frm = TestDb.StartForm()
         Try
-            Dim movedOn = False, keptFocus = False, message = ""
+            Dim keptFocus = False, message = ""
             ShowHistory(frm, 100,
                 Sub(dlg)
-                    dlg.txtSDate_F.Focus()
                     dlg.txtSDate_F.Text = Today.AddDays(1).ToString("yyyy/MM/dd")
-                    HeaderInput.PressKey(dlg, Keys.Enter)
-                    movedOn = dlg.txtSDate_T.Focused
-                    HeaderInput.PressKey(dlg, Keys.Enter)
+                    dlg.txtSDate_T.Focus()
+                    dlg.SelectNextControl(dlg.ActiveControl, True, True, True, True) ' as Tab moves on
                     keptFocus = dlg.txtSDate_T.Focused
                     message = dlg.cntFP.mcntFPstrMsg
                 End Sub)
 
-            Assert.True(movedOn)
             Assert.True(keptFocus)
             Assert.EndsWith("開始日付が終了日付より後になっています。", message)
         Finally

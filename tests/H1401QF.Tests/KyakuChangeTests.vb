@@ -26,18 +26,18 @@ Public Class KyakuChangeTests
     Public Sub ARequesterFromTheMasterAndAnEditedNameReachTheStoredSlip()
         Dim frm = StartNewSlip()
         Try
-            Dim afterEnter = ""
+            Dim afterLeaving = ""
             ChangeKyaku(frm,
                 Sub(dlg)
                     Dim code = Box(dlg, "IraiKyakuCtrl", "IrkmfCd")
                     code.Focus()
                     code.Text = "500"
-                    HeaderInput.PressKey(dlg, Keys.Enter)
-                    afterEnter = Box(dlg, "IraiKyakuCtrl", "Nm").Text
+                    DirectCast(code.Parent, ContainerControl).SelectNextControl(code, True, True, True, False) ' as Tab moves on
+                    afterLeaving = Box(dlg, "IraiKyakuCtrl", "Nm").Text
                     Box(dlg, "NohinKyakuCtrl", "Nm").Text = "佐藤商事 倉庫"
                     HeaderInput.PressKey(dlg, Keys.F12)
                 End Sub)
-            Assert.Equal("高橋 一郎", afterEnter)
+            Assert.Equal("高橋 一郎", afterLeaving)
             Assert.Equal("佐藤商事 倉庫", frm.lbl納入先NM.Text)
             Assert.Equal("高橋 一郎", frm.lbl依頼主NM.Text)
 

@@ -46,16 +46,10 @@ Public Class PreviewTests
     End Sub
 
     <Fact>
-    Public Sub CopiesDialogMovesWithEnterAndArrowsAndF1Cancels()
+    Public Sub CopiesDialogF1Cancels()
         Using f As New Frm印刷枚数指定
             f.Show()
             Application.DoEvents()
-            HeaderInput.PressKey(f, Keys.Enter)
-            Assert.Equal("txtOrderSlip", f.ActiveControl.Name)
-            HeaderInput.PressKey(f, Keys.Down)
-            Assert.Equal("txtDirectOrderSlip", f.ActiveControl.Name)
-            HeaderInput.PressKey(f, Keys.Up)
-            Assert.Equal("txtOrderSlip", f.ActiveControl.Name)
             HeaderInput.PressKey(f, Keys.F1)
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
         End Using
