@@ -479,12 +479,14 @@ Partial Public Class frmH1401QF
             If IsClicked終了or中止() Then
                 Return True
             End If
+            mlngLostJan = val
             ShowFooterMessage("商品 未登録")
             Return False
         ElseIf objSyohn.Value.mintDELDATE <> 0 Then
             If IsClicked終了or中止() Then
                 Return True
             End If
+            mlngLostJan = val
             ShowFooterMessage("商品 未登録")
             Return False
         End If

@@ -26,4 +26,30 @@ Public Class GridTests
             frm.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ProductMasterGetsTheRefusedJanWhileItsCellKeepsTheCursor()
+        TestData.ResetMasters()
+        Dim frm = TestDb.StartForm()
+        Try
+            HeaderInput.NewSlip(frm, 100)
+            Dim tpl = frm.Template1
+            GridInput.TypeCell(frm, 0, tpl.Kubn.CellIndex, "1")
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000099")
+            Dim shown As New List(Of String)
+            Using New DialogAnswerer(
+                Sub(f)
+                    Dim master = DirectCast(f, H1210MT.FrmH1210MT)
+                    shown.Add(master.gintInTenpo & ":" & master.glngInJan)
+                    f.DialogResult = DialogResult.Cancel
+                End Sub)
+                frm.CntFP.cntFkey_Down_Chk(20)
+                GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000011")
+                frm.CntFP.cntFkey_Down_Chk(20)
+            End Using
+            Assert.Equal({"1:4901000000099", "1:0"}, shown)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
