@@ -248,11 +248,11 @@ Public Class Frm予約商品検索
         Dim lngSDATE As Integer
         Dim lngEDATE As Integer
 
-        ' These implicit conversions need numeric text once slashes are removed. Text that is not
-        ' numeric throws InvalidCastException here. The default "0000/00/00" becomes 0.
-        lngCode = Me.TxtCD.Text
-        lngSDATE = Replace(Me.TxtSDATE.Text, "/", "")
-        lngEDATE = Replace(Me.txtEDATE.Text, "/", "")
+        ' Val reads the leading digits once slashes are removed; a cleared box or text that is not
+        ' numeric gives 0, which sets no condition. The default "0000/00/00" becomes 0.
+        lngCode = Val(Me.TxtCD.Text)
+        lngSDATE = Val(Replace(Me.TxtSDATE.Text, "/", ""))
+        lngEDATE = Val(Replace(Me.txtEDATE.Text, "/", ""))
 
         Me.dgvYSYO.DataSource = Nothing
 
@@ -296,6 +296,7 @@ Public Class Frm予約商品検索
     End Sub
 
     Private Sub dgvYSYO_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvYSYO.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         SelectRow()
         Close()
     End Sub

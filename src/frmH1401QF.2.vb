@@ -373,6 +373,7 @@ Partial Public Class frmH1401QF
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
+                friepassw?.Dispose()
             Case 8 'F8(削除)
                 ' 削除 テーブルより削除中・・・
                 Dim friepassw As FrmPassWard.frmPassW = Nothing
@@ -387,6 +388,7 @@ Partial Public Class frmH1401QF
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
+                friepassw?.Dispose()
             Case 20 ' 商品マスター
                 CntFP.mcntFPstrMsg = "商品マスターメンテナンスを起動中・・・"
                 CntFP.cntsubFP_Disp(5)
@@ -763,6 +765,7 @@ Partial Public Class frmH1401QF
         Dim printform = New Frm印刷枚数指定()
         ' Cancelling the copy-count dialog means no data is read and no preview is shown.
         If printform.ShowDialog(Me) <> DialogResult.OK Then
+            printform.Dispose()
             Return
         End If
 
@@ -772,6 +775,7 @@ Partial Public Class frmH1401QF
         ' was stored.
         Dim denp As clsQFLA.JucyuDenp = svc.GetData(SDate, Tenpo, SeqNo)
         Dim reports = CreateReports(denp, printform.ShipmentSlipNumber, printform.OrderSlipNumber, printform.DirectOrderSlipNumber).ToList()
+        printform.Dispose()
 
         ' プレビュー表示
         If reports.Count = 0 Then

@@ -156,11 +156,17 @@ Partial Public Class frmH1401QF
                 Exit Sub
             End If
 
+            ' A row whose Kubn is changed starts again from the template's cells, so no cell
+            ' stays locked by its earlier type.
+            If {0, 1, 4, 5, 9}.Contains(r) Then
+                For Each c As Cell In Template1.Row.Cells
+                    DetailInputView.Item(e.RowIndex, c.CellIndex).Selectable = c.Selectable
+                Next c
+            End If
+
             Select Case r
                 Case 0
                     For Each x In GetCellSelectableIfUnset()
-                        ' Cells are only ever set unselectable here. A row whose Kubn is changed
-                        ' later keeps the cells locked by its earlier type.
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x
                     e.NewCellPosition = New CellPosition(e.RowIndex, Template1.Jan.CellIndex)

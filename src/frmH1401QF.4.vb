@@ -105,6 +105,9 @@ Partial Public Class frmH1401QF
                             '処理なし
                         Else
                             ShowFooterMessage("予約管理番号の入力がありません")
+                            ' The row already holds the refused product: it keeps no code, so
+                            ' the next code typed, the old one too, loads its product again.
+                            m.Jan = 0
                             CType(DetailInputView.EditingControl, TextBox).SelectAll()
                             e.Cancel = True
                         End If
@@ -212,6 +215,7 @@ Partial Public Class frmH1401QF
                             End If
                             ShowFooterMessage("予約管理番号の入力がありません")
                             m.Hinban = String.Empty
+                            m.Jan = 0
                             CType(DetailInputView.EditingControl, TextBox).SelectAll()
                             e.Cancel = True
                             Exit Sub
@@ -239,6 +243,7 @@ Partial Public Class frmH1401QF
                                     If Not IsClicked終了or中止() Then
                                         ShowFooterMessage("予約管理番号の入力がありません")
                                         m.Hinban = String.Empty
+                                        m.Jan = 0
                                         CType(DetailInputView.EditingControl, TextBox).SelectAll()
                                         e.Cancel = True
                                     End If

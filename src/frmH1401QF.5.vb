@@ -460,7 +460,7 @@ Partial Public Class frmH1401QF
             .mcntFPintF_FUNC(6) = False : .mcntFPstrL_NAME(6) = "F6" : .mcntFPstrB_NAME(6) = "新規" : .mcntFPcolBColor(6) = gcolB新規 : .mcntFPcolFColor(6) = gcolF新規
             .mcntFPintF_FUNC(7) = False : .mcntFPstrL_NAME(7) = "F7" : .mcntFPstrB_NAME(7) = "変更" : .mcntFPcolBColor(7) = gcolB変更 : .mcntFPcolFColor(7) = gcolF変更
             .mcntFPintF_FUNC(8) = False : .mcntFPstrL_NAME(8) = "F8" : .mcntFPstrB_NAME(8) = "削除" : .mcntFPcolBColor(8) = gcolB削除 : .mcntFPcolFColor(8) = gcolF削除
-            .mcntFPintF_FUNC(10) = False : .mcntFPstrL_NAME(10) = "F10" : .mcntFPstrB_NAME(10) = "印刷" : .mcntFPcolBColor(10) = gcolF印字 : .mcntFPcolFColor(10) = gcolB印字
+            .mcntFPintF_FUNC(10) = False : .mcntFPstrL_NAME(10) = "F10" : .mcntFPstrB_NAME(10) = "印刷" : .mcntFPcolBColor(10) = gcolB印字 : .mcntFPcolFColor(10) = gcolF印字
             .mcntFPintF_FUNC(11) = False : .mcntFPstrL_NAME(11) = "F11" : .mcntFPstrB_NAME(11) = "検索" : .mcntFPcolBColor(11) = Color.LightGray : .mcntFPcolFColor(11) = Color.Black
             .mcntFPintF_FUNC(12) = False : .mcntFPstrL_NAME(12) = "F12" : .mcntFPstrB_NAME(12) = "実行" : .mcntFPcolBColor(12) = Color.WhiteSmoke : .mcntFPcolFColor(12) = Color.DarkGreen
 

@@ -761,6 +761,7 @@ Partial Public Class frmH1401QF
                         CType(sender, Control).Text = frmMASTER.mudtOutSYOHN(0).lngCD.ToString()
                         SelectionActions.MoveToNextCell.Execute(DetailInputView)
                     End If
+                    frmMASTER.Dispose()
 
                     Return 0
 

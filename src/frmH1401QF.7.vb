@@ -146,12 +146,15 @@ Partial Public Class frmH1401QF
 						.decURKINS = inputRow.Urkin
 				End Select
 
-				' Return and discount lines use -1 as the multiplier whatever their quantity, so a
-				' 500 discount line totals -500, as on the screen. Other lines multiply by quantity.
+				' Discount lines use -1 as the multiplier whatever their quantity, so a 500 discount
+				' line totals -500, as on the screen. Return lines multiply by the negated quantity,
+				' other lines by the quantity.
 				Dim plusMinusSign As Decimal
 				Select Case .MeisaiKubn
-					Case clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.値引
+					Case clsQFLA.MeisaiKubn.値引
 						plusMinusSign = -1
+					Case clsQFLA.MeisaiKubn.返品
+						plusMinusSign = -.decKOSU
 					Case clsQFLA.MeisaiKubn.割振ヘッダー
 						plusMinusSign = .decKOSU
 					Case Else

@@ -529,7 +529,7 @@ Partial Class frmH1401QF
         Me.txtDenp.Font = New System.Drawing.Font("ＭＳ ゴシック", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txtDenp.ImeMode = System.Windows.Forms.ImeMode.Off
         Me.txtDenp.Location = New System.Drawing.Point(873, 104)
-        Me.txtDenp.MaxLength = 8
+        Me.txtDenp.MaxLength = 12
         Me.txtDenp.Name = "txtDenp"
         Me.txtDenp.NnsCharMode = NnsTextBox.NnsTextBox.CHAR_MODE.NumericChar
         Me.txtDenp.NnsDecimal = 0

@@ -131,11 +131,11 @@ Public Class frm品番選択
                 Me.DialogResult = DialogResult.Cancel
                 Me.Close()
             Case F決定
-                Me.DialogResult = DialogResult.OK
-                hinban = TryCast(Me.dgvBody.CurrentRow.DataBoundItem, HinbanDto)
+                hinban = TryCast(Me.dgvBody.CurrentRow?.DataBoundItem, HinbanDto)
                 If hinban Is Nothing Then
                     Return
                 End If
+                Me.DialogResult = DialogResult.OK
                 Me._selectedJan = hinban.lngJAN
                 Me.Close()
 
@@ -148,11 +148,11 @@ Public Class frm品番選択
 
         Select Case e.KeyCode
             Case System.Windows.Forms.Keys.Enter
-                Me.DialogResult = DialogResult.OK
-                hinban = TryCast(Me.dgvBody.CurrentRow.DataBoundItem, HinbanDto)
+                hinban = TryCast(Me.dgvBody.CurrentRow?.DataBoundItem, HinbanDto)
                 If hinban Is Nothing Then
                     Return
                 End If
+                Me.DialogResult = DialogResult.OK
                 Me._selectedJan = hinban.lngJAN
                 Me.Close()
         End Select

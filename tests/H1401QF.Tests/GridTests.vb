@@ -18,6 +18,11 @@ Public Class GridTests
             Assert.Equal(0, frm.DetailInputView.CurrentCellPosition.RowIndex)
             Assert.True(frm.DetailInputView.CurrentCellPosition.CellIndex <> tpl.Kosu.CellIndex)
 
+            ' a line given type 5 (part number locked) and then type 1 gets its part number cell back
+            GridInput.TypeCell(frm, 1, tpl.Kubn.CellIndex, "5")
+            GridInput.TypeCell(frm, 1, tpl.Kubn.CellIndex, "1")
+            Assert.True(frm.DetailInputView.Item(1, tpl.Hinban.CellIndex).Selectable)
+
             ' an unknown line type keeps the cell with the footer message
             GridInput.TypeCell(frm, 1, tpl.Kubn.CellIndex, "7")
             Assert.Equal(New GrapeCity.Win.MultiRow.CellPosition(1, tpl.Kubn.CellIndex), frm.DetailInputView.CurrentCellPosition)

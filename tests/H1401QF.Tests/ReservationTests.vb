@@ -130,6 +130,32 @@ Public Class ReservationTests
     End Sub
 
     <Fact>
+    Public Sub ProductRefusedForWantOfAReservationLeavesTheLineWithoutCodeSoTheOldCodeLoadsAgain()
+        Seed("(1, 501, 4901000000011, 20200101, 20991231, 1000, 5)")
+        Dim frm = StartReservationSlip()
+        Try
+            Dim tpl = frm.Template1
+            GridInput.TypeCell(frm, 0, tpl.Kubn.CellIndex, "1")
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000011")
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000028")
+            Assert.Equal("予約管理番号の入力がありません", frm.CntFP.mcntFPstrMsg)
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000011")
+            Assert.Equal("Tシャツ 白", Line(frm, 0).SyohnNm)
+            Assert.Equal(5D, Line(frm, 0).ZKosu)
+
+            ' the part number of a product with no reservation, then the old JAN
+            GridInput.TypeCell(frm, 0, tpl.Hinban.CellIndex, "PK-200")
+            Assert.Equal("予約管理番号の入力がありません", frm.CntFP.mcntFPstrMsg)
+            frm.DetailInputView.CancelEdit()
+            GridInput.TypeCell(frm, 0, tpl.Jan.CellIndex, "4901000000011")
+            Assert.Equal("Tシャツ 白", Line(frm, 0).SyohnNm)
+            Assert.Equal(501, Line(frm, 0).YsyoDenp)
+        Finally
+            Close(frm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TypedReservationNumberTakesItsProductAndCasesAboveTheRemainderAreRefused()
         Seed("(1, 701, 4901000000011, 20200101, 20991231, 1000, 15)", TakenLine(93, 4901000000011, 3, 701))
         Dim frm = StartReservationSlip()
@@ -190,6 +216,7 @@ Public Class ReservationTests
                                          dlg.CntFP.cntFkey_Down_Chk(11)
                                          dlg.CntFP.cntFkey_Down_Chk(3)
                                          cleared = dlg.dgvYSYO.RowCount
+                                         dlg.TxtCD.Text = ""
                                          dlg.txtHinban.Text = "PK"
                                          dlg.CntFP.cntFkey_Down_Chk(11)
                                          found = dlg.dgvYSYO.RowCount
