@@ -158,7 +158,7 @@ Partial Public Class frmH1401QF
 
             ' A row whose Kubn is changed starts again from the template's cells, so no cell
             ' stays locked by its earlier type.
-            If {0, 1, 4, 5, 9}.Contains(r) Then
+            If [Enum].IsDefined(GetType(QFLA.MeisaiKubn), r) Then
                 For Each c As Cell In Template1.Row.Cells
                     DetailInputView.Item(e.RowIndex, c.CellIndex).Selectable = c.Selectable
                 Next c
