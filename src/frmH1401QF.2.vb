@@ -403,6 +403,7 @@ Partial Public Class frmH1401QF
                 mfrmMT1210.glngInJan = mlngLostJan
 
                 mfrmMT1210.ShowDialog()
+                mfrmMT1210.Dispose()
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
                 Refresh()

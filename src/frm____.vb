@@ -195,6 +195,7 @@ Public Class frm受注履歴
                     objCtl.Text = Format(frmCal.mdtmOutDate, "yyyy/MM/dd")
                     Me.SelectNextControl(objCtl, True, True, True, True)
                 End If
+                frmCal.Dispose()
                 e.Handled = True
         End Select
     End Sub
