@@ -9,15 +9,6 @@ Public Class PairCodeAndValue(Of TCode, TValue)
     End Sub
 End Class
 
-''' <summary>The same pair under the name the header combos use.</summary>
-Public Class d(Of TCode, TValue)
-    Inherits PairCodeAndValue(Of TCode, TValue)
-
-    Public Sub New(code As TCode, value As TValue)
-        MyBase.New(code, value)
-    End Sub
-End Class
-
 Public Module DetailInputViewModelExtensions
     ''' <summary>
     ''' A line that can be stored: it has a type, and a product line has its JAN, a discount or

@@ -439,12 +439,12 @@ Partial Public Class frmH1401QF
         cbo代引区分.ValueMember = "Cd"
         ' Each list item is built from the enum's Cd and Abbr.
         cbo代引区分.DataSource = clsQFLA.Extensions.KubnExtension.EnumValues(Of _
-        clsQFLA.DIKubn).Select(Function(x) New d(Of Integer, String)(x.Cd, x.Abbr)).ToList
+        clsQFLA.DIKubn).Select(Function(x) New PairCodeAndValue(Of Integer, String)(x.Cd, x.Abbr)).ToList
         '*配送区分
         cbo配送区分.DisplayMember = "Name"
         cbo配送区分.ValueMember = "Cd"
         cbo配送区分.DataSource = clsQFLA.Extensions.KubnExtension.EnumValues(Of _
-        clsQFLA.HSKubn).Select(Function(y) New d(Of Integer, String)(y.Cd, y.Abbr)).ToList
+        clsQFLA.HSKubn).Select(Function(y) New PairCodeAndValue(Of Integer, String)(y.Cd, y.Abbr)).ToList
 
     End Sub
 
