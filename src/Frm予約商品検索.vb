@@ -245,14 +245,14 @@ Public Class Frm予約商品検索
     Private Sub sub検索処理()
 
         Dim lngCode As Long
-        Dim lngSDATE As Integer
-        Dim lngEDATE As Integer
+        Dim intSDATE As Integer
+        Dim intEDATE As Integer
 
         ' Val reads the leading digits once slashes are removed; a cleared box or text that is not
         ' numeric gives 0, which sets no condition. The default "0000/00/00" becomes 0.
         lngCode = Val(Me.TxtCD.Text)
-        lngSDATE = Val(Replace(Me.TxtSDATE.Text, "/", ""))
-        lngEDATE = Val(Replace(Me.txtEDATE.Text, "/", ""))
+        intSDATE = Val(Replace(Me.TxtSDATE.Text, "/", ""))
+        intEDATE = Val(Replace(Me.txtEDATE.Text, "/", ""))
 
         Me.dgvYSYO.DataSource = Nothing
 
@@ -265,7 +265,7 @@ Public Class Frm予約商品検索
 
         ' EndDate comes from the caller and is passed in addition to the typed date range. Each
         ' row is wrapped in a VModel so the grid shows the computed remaining quantity.
-        Dim list As List(Of VModel) = New clsQFLA.YsyoDao(gobjCommDB).SearchForZan(lngCode, lngSDATE, lngEDATE, Me.EndDate, Me.txtHinban.Text.Trim).Select(Function(dto)
+        Dim list As List(Of VModel) = New clsQFLA.YsyoDao(gobjCommDB).SearchForZan(lngCode, intSDATE, intEDATE, Me.EndDate, Me.txtHinban.Text.Trim).Select(Function(dto)
                                                                                                                                                         Return New VModel(dto)
                                                                                                                                                     End Function).ToList
         If list.Count <> 0 Then

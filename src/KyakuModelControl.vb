@@ -108,7 +108,7 @@ Public Class KyakuModelControl
             Dim irkmfData = irkmf.Find(inputCd)
 
             If irkmfData IsNot Nothing Then
-                Me.ShowKyakuData(KmfDataToKyakuModel(irkmfData.Value, inputCd))
+                Me.ShowKyakuData(IrkmfDataToKyakuModel(irkmfData.Value, inputCd))
             Else
                 ' An unknown code still replaces every field: the address fields are left unset
                 ' and the name shows "未登録".
@@ -117,7 +117,7 @@ Public Class KyakuModelControl
         End If
     End Sub
 
-    Private Function KmfDataToKyakuModel(data As clsIRKMF.mclsIRKMF.DataM, code As Long) As KyakuModel
+    Private Function IrkmfDataToKyakuModel(data As clsIRKMF.mclsIRKMF.DataM, code As Long) As KyakuModel
         Return New KyakuModel() With {
             .Cd = Me._kyaku.Cd,
             .Name = data.mstrNM,

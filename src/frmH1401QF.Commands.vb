@@ -149,18 +149,15 @@ Partial Public Class frmH1401QF
         subMF_Index_Get_Bumon()
         subMF_Index_Get_Siire()
         '色名称、サイズ名称（マスターメンテの区分：無、有（A:3桁名称、B:6桁名称））
-        Dim enmIndex As Integer = 8
         ' Colour names (index 8) and size names (index 6) are loaded here only when their
         ' name-type flag is off.
         If Not gblnColorNameType Then
             ' 無の場合（色名称）
-            enmIndex = 8
-            subMF_Index_Get_その他名(gdtbCOLOR, enmIndex)
+            subMF_Index_Get_その他名(gdtbCOLOR, 8)
         End If
         If Not gblnSizeNameType Then
             ' 無の場合（サイズ名称）
-            enmIndex = 6
-            subMF_Index_Get_その他名(gdtbSIZE, enmIndex)
+            subMF_Index_Get_その他名(gdtbSIZE, 6)
         End If
         '単位
         subMF_Index_Get_その他名(gdtbTani, 18)
@@ -168,19 +165,19 @@ Partial Public Class frmH1401QF
         subMF_Index_Get_その他名(gdtbBkkubn, 40)
 
         '摘要取得
-        Dim mdtbMemo As DataTable = Nothing
+        Dim dtbMemo As DataTable = Nothing
 
 
         Dim dr1 As DataRow
 
         ' A row with CD 0 and no NM is inserted first, so the memo combo has a leading entry that
         ' is not from the master.
-        subMF_Index_Get_その他名(mdtbMemo, 357)
-        dr1 = mdtbMemo.NewRow
+        subMF_Index_Get_その他名(dtbMemo, 357)
+        dr1 = dtbMemo.NewRow
         dr1("CD") = 0
-        mdtbMemo.Rows.InsertAt(dr1, 0)
+        dtbMemo.Rows.InsertAt(dr1, 0)
 
-        txt摘要.DataSource = mdtbMemo
+        txt摘要.DataSource = dtbMemo
         txt摘要.DisplayMember = "NM"
 
         subSet_MrsPropaty()
@@ -359,36 +356,36 @@ Partial Public Class frmH1401QF
                 Call subSetFocus_KeyControl()
             Case 7 'F7(変更)
                 ' F7(変更) テーブルへ登録中・・・
-                Dim friepassw As FrmPassWard.frmPassW = Nothing
+                Dim frmPassword As FrmPassWard.frmPassW = Nothing
                 If 0 < gintIni伝票変更Pass Then
-                    friepassw = New FrmPassWard.frmPassW()
-                    friepassw.ShowDialog()
+                    frmPassword = New FrmPassWard.frmPassW()
+                    frmPassword.ShowDialog()
                 End If
-                ' When gintIni伝票変更Pass is 0, no dialog is created. OrElse then stops friepassw,
+                ' When gintIni伝票変更Pass is 0, no dialog is created. OrElse then stops frmPassword,
                 ' still Nothing, from being read.
-                If 0 = gintIni伝票変更Pass OrElse friepassw.DialogResult = DialogResult.Yes Then
+                If 0 = gintIni伝票変更Pass OrElse frmPassword.DialogResult = DialogResult.Yes Then
                     genmMode = 処理Mode.変更
                     Call sub処理区分画面設定(genmMode)
                     mblnFkeyUse(11) = True '前処理    {Ｆ１１}
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
-                friepassw?.Dispose()
+                frmPassword?.Dispose()
             Case 8 'F8(削除)
                 ' 削除 テーブルより削除中・・・
-                Dim friepassw As FrmPassWard.frmPassW = Nothing
+                Dim frmPassword As FrmPassWard.frmPassW = Nothing
                 If 0 < gintIni伝票変更Pass Then
-                    friepassw = New FrmPassWard.frmPassW()
-                    friepassw.ShowDialog()
+                    frmPassword = New FrmPassWard.frmPassW()
+                    frmPassword.ShowDialog()
                 End If
-                If 0 = gintIni伝票変更Pass OrElse friepassw.DialogResult = DialogResult.Yes Then
+                If 0 = gintIni伝票変更Pass OrElse frmPassword.DialogResult = DialogResult.Yes Then
                     genmMode = 処理Mode.削除
                     Call sub処理区分画面設定(genmMode)
                     mblnFkeyUse(11) = True '前処理    {Ｆ１１}
                     Call subFkey_Function()
                     Call subSetFocus_KeyControl()
                 End If
-                friepassw?.Dispose()
+                frmPassword?.Dispose()
             Case 20 ' 商品マスター
                 CntFP.mcntFPstrMsg = "商品マスターメンテナンスを起動中・・・"
                 CntFP.cntsubFP_Disp(5)
@@ -396,14 +393,14 @@ Partial Public Class frmH1401QF
                 mblnFlagMT1210 = True
                 CntFP.cntsubFP_Focus(10)
 
-                Dim mfrmMT1210 = New H1210MT.FrmH1210MT(gobjCommDB, gstrPGMID)
-                mfrmMT1210.gintInTenpo = Me.Tenpo
+                Dim frmMT1210 = New H1210MT.FrmH1210MT(gobjCommDB, gstrPGMID)
+                frmMT1210.gintInTenpo = Me.Tenpo
                 ' mlngLostJan is handed to the product master. Screen initialisation resets it to
                 ' 0.
-                mfrmMT1210.glngInJan = mlngLostJan
+                frmMT1210.glngInJan = mlngLostJan
 
-                mfrmMT1210.ShowDialog()
-                mfrmMT1210.Dispose()
+                frmMT1210.ShowDialog()
+                frmMT1210.Dispose()
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
                 Refresh()
@@ -556,10 +553,10 @@ Partial Public Class frmH1401QF
         Dim blnTANTO As Boolean   '担当者情報取得
 
         Dim lngTANTO As Long
-        Dim intCD消費税 As Integer
+        Dim intCD担当者 As Integer
         Dim strERR As String
 
-        intCD消費税 = -14
+        intCD担当者 = -14
 
 
         '処理区分チェックされていれば全てに該当するFLAG をTRUEにする
@@ -590,7 +587,7 @@ Partial Public Class frmH1401QF
                         mblnERR_On = True
                         CntHP.mcntHP_NAME(8) = glngIni担当者.ToString
 
-                        Call fnc検索ByMasterGet(intCD消費税, Nothing)
+                        Call fnc検索ByMasterGet(intCD担当者, Nothing)
                     End If
                 End If
 
@@ -600,7 +597,7 @@ Partial Public Class frmH1401QF
 
                 mblnERR_On = True
 
-                Call fnc検索ByMasterGet(intCD消費税, Nothing)
+                Call fnc検索ByMasterGet(intCD担当者, Nothing)
             End If
         End If
 

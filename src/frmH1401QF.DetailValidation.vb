@@ -79,19 +79,19 @@ Partial Public Class frmH1401QF
                 End If
 
             Case Template1.Jan.CellIndex ' 商品 JAN
-                Dim intJan As Long
-                Long.TryParse(e.FormattedValue, intJan)
+                Dim lngJan As Long
+                Long.TryParse(e.FormattedValue, lngJan)
                 ' A row with type 0 takes no code; the edit is reverted.
                 If m.Kubn = 0 Then
                     DetailInputView.CancelEdit()
                     Exit Sub
-                ElseIf intJan = 0 Then
+                ElseIf lngJan = 0 Then
                     Exit Sub
                 End If
 
-                If m.Jan = intJan Then Exit Sub
+                If m.Jan = lngJan Then Exit Sub
 
-                If Not SetJanToModel(m, intJan) Then
+                If Not SetJanToModel(m, lngJan) Then
                     CType(DetailInputView.EditingControl, TextBox).SelectAll()
                     e.Cancel = True
                     Exit Sub
@@ -100,7 +100,7 @@ Partial Public Class frmH1401QF
                 ' When the form's Kubn is 2, a product must be matched to an outstanding
                 ' reservation before the row is accepted.
                 If Me.Kubn = 2 Then
-                    If Not Show予約商品検索(m, intJan) Then
+                    If Not Show予約商品検索(m, lngJan) Then
                         If IsClicked終了or中止() Then
                             '処理なし
                         Else
@@ -315,16 +315,16 @@ Partial Public Class frmH1401QF
                 m.Urkei = calc.Round(m.Urkin * val, 0, gintRound売価)
 
             Case Template1.Box.CellIndex ' ケース
-                Dim intBox As Decimal
-                Decimal.TryParse(e.FormattedValue, intBox)
+                Dim decBox As Decimal
+                Decimal.TryParse(e.FormattedValue, decBox)
 
-                If m.Box = intBox Then Exit Sub
+                If m.Box = decBox Then Exit Sub
 
                 ' Zero cases leave the quantity as it was.
-                If intBox = 0 Then Exit Sub
+                If decBox = 0 Then Exit Sub
 
                 '在庫数チェック
-                If Kubn = 2 AndAlso m.Kubn = 1 AndAlso intBox * m.Irisuu > m.ZKosu Then
+                If Kubn = 2 AndAlso m.Kubn = 1 AndAlso decBox * m.Irisuu > m.ZKosu Then
                     If IsClicked終了or中止() Then
                         Exit Sub
                     End If
@@ -334,7 +334,7 @@ Partial Public Class frmH1401QF
                     Exit Sub
                 End If
 
-                m.Kosu = m.Irisuu * intBox
+                m.Kosu = m.Irisuu * decBox
 
                 Dim calc As New Rounding
                 m.Urkei = calc.Round(m.Urkin * m.Kosu, 0, gintRound売価)

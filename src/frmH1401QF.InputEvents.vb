@@ -4,7 +4,7 @@ Partial Public Class frmH1401QF
     Inherits Form
 
     Private Sub txtDenp_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDenp.KeyDown
-        Dim mstrMSG As String = ""
+        Dim strMSG As String = ""
 
         'エンターキーで処理する
         If e.KeyCode <> Keys.Enter Then Return
@@ -46,9 +46,9 @@ Partial Public Class frmH1401QF
                 Dim jucyuService As New clsQFLA.JucyuService(gobjCommDB)
                 Dim datas As List(Of clsQFLA.JucyuDenp) = jucyuService.GetDenpList(Me.Denp).ToList()
                 If datas.Count = 0 Then
-                    mstrMSG = "この受注伝票はありません。" & vbCrLf & _
+                    strMSG = "この受注伝票はありません。" & vbCrLf & _
                                       "    　　　　処理を中止します。"
-                    MessageBox.Show(mstrMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show(strMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return
                 ElseIf datas.Count = 1 Then
                     Dim data As clsQFLA.JucyuDenp = datas(0)
@@ -186,13 +186,13 @@ Partial Public Class frmH1401QF
             Return False
         End If
         '----------------------------------------------------------------------
-        Dim ChkFlg_ As Integer = 0
+        Dim intChkFlg As Integer = 0
 
         If Not Exists(gdtbTENPO, Me.Tenpo) Then
-            ChkFlg_ = 2
+            intChkFlg = 2
         End If
 
-        If ChkFlg_ = 0 Then
+        If intChkFlg = 0 Then
             ' A code of 0 or less skips the master check for customer, delivery address and
             ' requester.
             If Me.Kyaku > 0 Then
@@ -202,42 +202,42 @@ Partial Public Class frmH1401QF
 
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    ChkFlg_ = 3
+                    intChkFlg = 3
                 End If
             End If
         End If
 
-        If ChkFlg_ = 0 Then
+        If intChkFlg = 0 Then
             If Me.NohinKyaku > 0 Then
                 gobjKmf.mlngCd = Me.NohinKyaku
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    ChkFlg_ = 4
+                    intChkFlg = 4
                 End If
             End If
         End If
 
-        If ChkFlg_ = 0 Then
+        If intChkFlg = 0 Then
             If Me.IraiKyaku > 0 Then
                 gobjKmf.mlngCd = Me.IraiKyaku
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    ChkFlg_ = 5
+                    intChkFlg = 5
                 End If
             End If
         End If
 
-        If ChkFlg_ = 0 Then
+        If intChkFlg = 0 Then
             If Exists(gdtbTANTO, Me.Tanto) = False Then
-                ChkFlg_ = 7
+                intChkFlg = 7
             End If
         End If
 
-        If ChkFlg_ > 0 Then
-            strMSG = String.Format("{0}の登録がありません", Getlbl名称(ChkFlg_))
+        If intChkFlg > 0 Then
+            strMSG = String.Format("{0}の登録がありません", Getlbl名称(intChkFlg))
 
             MessageBox.Show(strMSG, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            mctrlKey(ChkFlg_).Focus()
+            mctrlKey(intChkFlg).Focus()
             Return False
         End If
         Return True

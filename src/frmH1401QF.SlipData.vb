@@ -28,8 +28,8 @@ Partial Public Class frmH1401QF
 	End Structure
 
 	Private Function ToJyucyuServiceData() As clsQFLA.JucyuDenp
-		Dim taxCalclator As New clsQFLA.TaxCalculator(gobjCommDB, gint端数処理, SDate)
-		Dim totalCalclator As New clsQFLA.TotalCalculator(ValidData, taxCalclator)
+		Dim taxCalculator As New clsQFLA.TaxCalculator(gobjCommDB, gint端数処理, SDate)
+		Dim totalCalculator As New clsQFLA.TotalCalculator(ValidData, taxCalculator)
 		Dim result As New List(Of clsQFLA.JucyuDetail)
 		Dim tmpJucyuDetail As clsQFLA.JucyuDetail
 		For Each inputRow As DetailInputViewModel In ValidData
@@ -55,8 +55,8 @@ Partial Public Class frmH1401QF
 				.lngTANTO = Tanto
 				.lngJYTANTO = ReceiveTanto
 				' Slip-level subtotal and tax are copied onto every line, not per line amounts.
-				.decKEI = totalCalclator.SubtotalAmount
-				.decZEI = totalCalclator.ExcludingTax
+				.decKEI = totalCalculator.SubtotalAmount
+				.decZEI = totalCalculator.ExcludingTax
 				.intDIKUBN = DaibikiKubn
 				.intHSKUBN = HaisoKubn
 				.strKTANTO = KyakuTanto
@@ -131,7 +131,7 @@ Partial Public Class frmH1401QF
 						If inputRow.Kubn = clsQFLA.MeisaiKubn.通 AndAlso inputRow.Urkin = inputRow.stSyohn.mdecUKIN Then
 							.decURKINS = inputRow.stSyohn.mdecUKINS
 						Else
-							.decURKINS = taxCalclator.GetPriceWithTax(.decURKIN, .intBUMON)
+							.decURKINS = taxCalculator.GetPriceWithTax(.decURKIN, .intBUMON)
 						End If
 					Case 1
 						.decURKINS = inputRow.Urkin
@@ -139,7 +139,7 @@ Partial Public Class frmH1401QF
 						If inputRow.Kubn = clsQFLA.MeisaiKubn.通 AndAlso inputRow.Urkin = inputRow.stSyohn.mdecUKINS Then
 							.decURKIN = inputRow.stSyohn.mdecUKIN
 						Else
-							.decURKIN = taxCalclator.GetPriceWithoutTax(.decURKINS, .intBUMON)
+							.decURKIN = taxCalculator.GetPriceWithoutTax(.decURKINS, .intBUMON)
 						End If
 					Case 2
 						.decURKIN = inputRow.Urkin
@@ -186,7 +186,7 @@ Partial Public Class frmH1401QF
 		Next
 		' Runs after every line is built because the allocation needs the whole list. It changes
 		' URKEN/URKES on the same objects held in result.
-		ResetURKEI(totalCalclator, result)
+		ResetURKEI(totalCalculator, result)
 
 		Dim JucyuDenp As New clsQFLA.JucyuDenp(SDate, Tenpo, SeqNo, New clsQFLA.JucyuDetailList(result))
 
@@ -198,32 +198,32 @@ Partial Public Class frmH1401QF
 		' gives 3.33 each, rounded to 3, allocated 9.
 		If calculator.IncludedAmount <> 0 Then
 			'納品・受注合計が消費税済でないと端数差が出る可能性がある
-			Dim sumNonussrKenSei As Decimal = 0
-			Dim calcedKenSei As List(Of clsQFLA.JucyuDetail) = New List(Of clsQFLA.JucyuDetail)()
+			Dim sumIncludingTax As Decimal = 0
+			Dim taxedDetails As List(Of clsQFLA.JucyuDetail) = New List(Of clsQFLA.JucyuDetail)()
 			For Each mei As clsQFLA.JucyuDetail In meisai
 				Select Case mei.MeisaiKubn
                     Case clsQFLA.MeisaiKubn.通, clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.割振ヘッダー
                         '内消費税
                         If mei.intTAXKUBN = 1 Then
                             '納品額消費税
-                            Dim udct全体消費税額 As Decimal = mei.decURKES * calculator.IncludingTax / calculator.IncludedAmount
-                            udct全体消費税額 = System.Math.Round(udct全体消費税額, MidpointRounding.AwayFromZero)
-                            mei.decURKEN = mei.decURKES - udct全体消費税額
-                            sumNonussrKenSei += udct全体消費税額
-                            calcedKenSei.Add(mei)
+                            Dim dec按分税額 As Decimal = mei.decURKES * calculator.IncludingTax / calculator.IncludedAmount
+                            dec按分税額 = System.Math.Round(dec按分税額, MidpointRounding.AwayFromZero)
+                            mei.decURKEN = mei.decURKES - dec按分税額
+                            sumIncludingTax += dec按分税額
+                            taxedDetails.Add(mei)
                         End If
                 End Select
 			Next
-			calcedKenSei = calcedKenSei.OrderByDescending(Function(a) a.decURKEN).ToList()
+			taxedDetails = taxedDetails.OrderByDescending(Function(a) a.decURKEN).ToList()
 
 			' Positive means less tax was allocated than the slip total, so net amounts go down by
 			' 1 each. In the example the difference is 1, and the largest line's URKEN drops from
 			' 97 to 96.
-			Dim sabun As Integer = calculator.IncludingTax - sumNonussrKenSei
+			Dim sabun As Integer = calculator.IncludingTax - sumIncludingTax
 			' Passes over the lines repeatedly, by descending amount, moving 1 per line per pass
 			' until the rounded shares add up to the slip tax, or at once when no line takes a share.
-			Do While (sabun <> 0 AndAlso calcedKenSei.Count > 0)
-				For Each meisaiData As clsQFLA.JucyuDetail In calcedKenSei
+			Do While (sabun <> 0 AndAlso taxedDetails.Count > 0)
+				For Each meisaiData As clsQFLA.JucyuDetail In taxedDetails
 					If sabun > 0 Then
 						meisaiData.decURKEN -= 1
 						sabun -= 1
@@ -242,26 +242,26 @@ Partial Public Class frmH1401QF
 		' difference is then pushed into URKES, largest gross line first.
 		If calculator.ExcludedAmount <> 0 Then
 			'納品・受注合計が消費税済でないと端数差が出る可能性がある
-			Dim sumSussrKenSei As Decimal = 0
-			Dim calcedKenSei As List(Of clsQFLA.JucyuDetail) = New List(Of clsQFLA.JucyuDetail)()
+			Dim sumExcludingTax As Decimal = 0
+			Dim taxedDetails As List(Of clsQFLA.JucyuDetail) = New List(Of clsQFLA.JucyuDetail)()
 			For Each mei As clsQFLA.JucyuDetail In meisai
 				Select Case mei.MeisaiKubn
 					Case clsQFLA.MeisaiKubn.通, clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.割振ヘッダー
 						If mei.intTAXKUBN = 0 Then
 							'受注額消費税
-							Dim udct全体消費税額 As Decimal = mei.decURKEN * calculator.ExcludingTax / calculator.ExcludedAmount
-							udct全体消費税額 = System.Math.Round(udct全体消費税額, MidpointRounding.AwayFromZero)
-							mei.decURKES = mei.decURKEN + udct全体消費税額
-							sumSussrKenSei += udct全体消費税額
-							calcedKenSei.Add(mei)
+							Dim dec按分税額 As Decimal = mei.decURKEN * calculator.ExcludingTax / calculator.ExcludedAmount
+							dec按分税額 = System.Math.Round(dec按分税額, MidpointRounding.AwayFromZero)
+							mei.decURKES = mei.decURKEN + dec按分税額
+							sumExcludingTax += dec按分税額
+							taxedDetails.Add(mei)
                         End If
                 End Select
 			Next
-			calcedKenSei = calcedKenSei.OrderByDescending(Function(a) a.decURKES).ToList()
+			taxedDetails = taxedDetails.OrderByDescending(Function(a) a.decURKES).ToList()
 
-			Dim sabun As Integer = calculator.ExcludingTax - sumSussrKenSei
-			Do While (sabun <> 0 AndAlso calcedKenSei.Count > 0)
-				For Each meisaiData As clsQFLA.JucyuDetail In calcedKenSei
+			Dim sabun As Integer = calculator.ExcludingTax - sumExcludingTax
+			Do While (sabun <> 0 AndAlso taxedDetails.Count > 0)
+				For Each meisaiData As clsQFLA.JucyuDetail In taxedDetails
 					If sabun > 0 Then
 						meisaiData.decURKES += 1
 						sabun -= 1
@@ -278,33 +278,33 @@ Partial Public Class frmH1401QF
 	End Sub
 
 	Private Function fncGet_1伝票() As Boolean
-		Dim WhereStr As String = ""
+		Dim strMsg As String = ""
 
 		Dim jucyuService As New clsQFLA.JucyuService(gobjCommDB)
 		Dim jucyuData As clsQFLA.JucyuDenp = jucyuService.GetData(SDate, Tenpo, SeqNo)
 
 		' Refusals here and below clear the sequence label and return False, so nothing is loaded.
 		If jucyuData.Count = 0 Then
-			WhereStr = "この受注伝票の明細行はありません。"
-			MessageBox.Show(WhereStr, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+			strMsg = "この受注伝票の明細行はありません。"
+			MessageBox.Show(strMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 			lbl受注連番CD.Text = String.Empty
 			Return False
 		End If
 
 		If jucyuData.SalesDenpNo > 0 Then
-			WhereStr = "この受注伝票には既に売上済のデータがあります。" + vbNewLine +
+			strMsg = "この受注伝票には既に売上済のデータがあります。" + vbNewLine +
 							   "    　　　　処理を中止します。"
-			MessageBox.Show(WhereStr, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+			MessageBox.Show(strMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 			lbl受注連番CD.Text = String.Empty
 			Return False
 		End If
 
 		' Only continues into loading if the user confirms with OK.
 		If jucyuData.hasFixedOrder() Then
-			WhereStr = "この受注伝票には既に発注確定済のデータがあります。" + vbNewLine +
+			strMsg = "この受注伝票には既に発注確定済のデータがあります。" + vbNewLine +
 								"変更しますか。(発注データは再作成されます。)"
 
-			Dim msgResult As DialogResult = MessageBox.Show(WhereStr, "確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
+			Dim msgResult As DialogResult = MessageBox.Show(strMsg, "確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation)
 
 			If msgResult = DialogResult.Cancel Then
 				lbl受注連番CD.Text = String.Empty

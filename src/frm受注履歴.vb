@@ -158,12 +158,12 @@ Public Class frm受注履歴
 
     Private Function txtSDateToIsValid() As Boolean
 
-        Dim todateF As Integer = modMyTool.fncCheck_CInt(txtSDate_F.Text)
-        Dim todateT As Integer = modMyTool.fncCheck_CInt(txtSDate_T.Text)
+        Dim dateFrom As Integer = modMyTool.fncCheck_CInt(txtSDate_F.Text)
+        Dim dateTo As Integer = modMyTool.fncCheck_CInt(txtSDate_T.Text)
 
         ' A from-date later than the to-date is rejected, and the message is shown in the function
         ' key panel.
-        If todateF > todateT Then
+        If dateFrom > dateTo Then
             _commDB.FncGET_MSG(0, 16)
             cntFP.mcntFPstrMsg = lblSDate.Text & "の" & _commDB.mstrMsg_2
             cntFP.cntsubFP_Disp(5)
