@@ -76,27 +76,18 @@ Partial Public Class frmH1401QF
     ''' Only the code 0 list and the code 1 list are the same.
     ''' </summary>
     Private Iterator Function GetCellSelectableIfUnset() As IEnumerable(Of KeyValuePair(Of Cell, Boolean))
-        With Template1
-        End With
-
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Hacyu, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.NokiDate, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Tani, False)
     End Function
 
     Private Iterator Function GetCellSelectableIfSyohn() As IEnumerable(Of KeyValuePair(Of Cell, Boolean))
-        With Template1
-        End With
-
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Hacyu, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.NokiDate, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Tani, False)
     End Function
 
     Private Iterator Function GetCellSelectableIfNebiki() As IEnumerable(Of KeyValuePair(Of Cell, Boolean))
-        With Template1
-        End With
-
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.SyohnNm, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Kosu, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Kakeritu, False)
@@ -108,9 +99,6 @@ Partial Public Class frmH1401QF
     End Function
 
     Private Iterator Function GetCellSelectableIfUnchin() As IEnumerable(Of KeyValuePair(Of Cell, Boolean))
-        With Template1
-        End With
-
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Hinban, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Color, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.SSize, False)
@@ -121,9 +109,6 @@ Partial Public Class frmH1401QF
     End Function
 
     Private Iterator Function GetCellSelectableIfTekiyo() As IEnumerable(Of KeyValuePair(Of Cell, Boolean))
-        With Template1
-        End With
-
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Urkei, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Kosu, False)
         Yield New KeyValuePair(Of Cell, Boolean)(Template1.Tani, False)

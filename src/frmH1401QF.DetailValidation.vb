@@ -200,9 +200,6 @@ Partial Public Class frmH1401QF
                         Exit Sub
                     End If
 
-                    '古い品番を保持
-                    Dim 保持品番 As String = m.Hinban
-
                     If Not Me.SetJanToModel(m, result(0).lngJAN) Then
                         CType(DetailInputView.EditingControl, TextBox).SelectAll()
                         e.Cancel = True
@@ -230,9 +227,6 @@ Partial Public Class frmH1401QF
                     End If
                     Using form品番選択 = New frm品番選択(result)
                         If form品番選択.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                            '古い品番を保持
-                            Dim 保持品番 As String = m.Hinban
-
                             If Not Me.SetJanToModel(m, form品番選択.SelectedJan) Then
                                 CType(DetailInputView.EditingControl, TextBox).SelectAll()
                                 e.Cancel = True

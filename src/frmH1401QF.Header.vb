@@ -431,7 +431,6 @@ Partial Public Class frmH1401QF
         '-----------------------------------
         ' コンボデータ作成
         '-----------------------------------
-        Dim udtsar As New Dictionary(Of Integer, String)
         '* 代引区分
         cbo代引区分.DisplayMember = "Name"
         ' DaibikiKubn and HaisoKubn read and write through this ValueMember, so it must name the

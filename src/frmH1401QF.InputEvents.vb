@@ -492,7 +492,7 @@ Partial Public Class frmH1401QF
         If e.KeyCode = Keys.Home Then
             Dim lngCode = fnc検索ByMasterGet(14, Nothing)
             If -1 < lngCode Then
-                Me.Tanto = CLng(lngCode)
+                Me.Tanto = lngCode
             End If
         End If
     End Sub
@@ -502,7 +502,7 @@ Partial Public Class frmH1401QF
 
         Dim lngCode = fnc検索ByMasterGet(14, Nothing)
         If -1 < lngCode Then
-            Me.Tanto = CLng(lngCode)
+            Me.Tanto = lngCode
             SelectNextControl(txtTanto, True, True, True, True)
         Else
             txtTanto.Focus()
@@ -514,7 +514,7 @@ Partial Public Class frmH1401QF
         If e.KeyCode = Keys.Home Then
             Dim lngCode = fnc検索ByMasterGet(14, Nothing)
             If -1 < lngCode Then
-                Me.ReceiveTanto = CLng(lngCode)
+                Me.ReceiveTanto = lngCode
             End If
         End If
     End Sub
@@ -523,7 +523,7 @@ Partial Public Class frmH1401QF
 
         Dim lngCode = fnc検索ByMasterGet(14, Nothing)
         If -1 < lngCode Then
-            Me.ReceiveTanto = CLng(lngCode)
+            Me.ReceiveTanto = lngCode
             SelectNextControl(txt受注Tanto, True, True, True, True)
         Else
             txt受注Tanto.Focus()
@@ -535,16 +535,13 @@ Partial Public Class frmH1401QF
     ''' it is there: Mono raises DropDownClosed twice when an item is clicked.
     ''' </summary>
     Private Sub cboTenpo_DropDown(sender As Object, e As EventArgs) Handles cboTenpo.DropDown
-        Dim agp As ComboBox = cboTenpo
-
         'Labelのサイズを超える場合  適宜変更してください
 
-        agp.Width += lblTenpoNM.Width
+        cboTenpo.Width += lblTenpoNM.Width
     End Sub
 
     Private Sub cboTenpo_DropDownClosed(sender As Object, e As EventArgs) Handles cboTenpo.DropDownClosed
-        Dim agp As ComboBox = cboTenpo
-        If agp.Width > lblTenpoNM.Width Then agp.Width -= lblTenpoNM.Width
+        If cboTenpo.Width > lblTenpoNM.Width Then cboTenpo.Width -= lblTenpoNM.Width
 
         SelectNextControl(txtTenpo, True, True, True, True)
     End Sub
@@ -557,16 +554,13 @@ Partial Public Class frmH1401QF
     End Sub
 
     Private Sub cboTanto_DropDown(sender As Object, e As EventArgs) Handles cboTanto.DropDown
-        Dim agp As ComboBox = cboTanto
-
         'Labelのサイズを超える場合  適宜変更してください
 
-        agp.Width += lblTantoNM.Width
+        cboTanto.Width += lblTantoNM.Width
     End Sub
 
     Private Sub cboTanto_DropDownClosed(sender As Object, e As EventArgs) Handles cboTanto.DropDownClosed
-        Dim agp As ComboBox = cboTanto
-        If agp.Width > lblTantoNM.Width Then agp.Width -= lblTantoNM.Width
+        If cboTanto.Width > lblTantoNM.Width Then cboTanto.Width -= lblTantoNM.Width
 
         SelectNextControl(txtTanto, True, True, True, True)
     End Sub
@@ -577,15 +571,12 @@ Partial Public Class frmH1401QF
     End Sub
 
     Private Sub cbo受注Tanto_DropDown(sender As Object, e As EventArgs) Handles cbo受注Tanto.DropDown
-        Dim agp As ComboBox = cbo受注Tanto
-
         'Labelのサイズを超える場合  適宜変更してください
 
-        agp.Width += lbl受注TantoNM.Width
+        cbo受注Tanto.Width += lbl受注TantoNM.Width
     End Sub
     Private Sub cbo受注Tanto_DropDownClosed(sender As Object, e As EventArgs) Handles cbo受注Tanto.DropDownClosed
-        Dim agp As ComboBox = cbo受注Tanto
-        If agp.Width > lbl受注TantoNM.Width Then agp.Width -= lbl受注TantoNM.Width
+        If cbo受注Tanto.Width > lbl受注TantoNM.Width Then cbo受注Tanto.Width -= lbl受注TantoNM.Width
 
         SelectNextControl(txt受注Tanto, True, True, True, True)
     End Sub
@@ -726,8 +717,6 @@ Partial Public Class frmH1401QF
     ''' cancelled, and -1 for any other cell.
     ''' </summary>
     Private Function fncShowMaster(ByRef sender As Object, blnDoubleClick As Boolean) As Integer
-        Dim returnValue As Integer = -1
-
         If Me.DetailInputView.RowCount > 0 Then
             Dim intRowIndex As Integer = Me.DetailInputView.CurrentRow.Index
 

@@ -188,9 +188,7 @@ Partial Public Class frmH1401QF
 		' URKEN/URKES on the same objects held in result.
 		ResetURKEI(totalCalculator, result)
 
-		Dim JucyuDenp As New clsQFLA.JucyuDenp(SDate, Tenpo, SeqNo, New clsQFLA.JucyuDetailList(result))
-
-		Return JucyuDenp
+		Return New clsQFLA.JucyuDenp(SDate, Tenpo, SeqNo, New clsQFLA.JucyuDetailList(result))
 	End Function
 	Private Sub ResetURKEI(calculator As clsQFLA.TotalCalculator, meisai As List(Of clsQFLA.JucyuDetail))
 		' Tax-inclusive lines get a share of the slip's included tax in proportion to their
@@ -386,8 +384,6 @@ Partial Public Class frmH1401QF
 	End Sub
 
 	Private Sub sub表示_1伝票()
-		Dim stMsg As String = ""
-
 		'NOTE Fキーの入力規制(Fキーパネルの単位ごとに無効にするもの)
 		Call sub処理区分Fkey設定(genmMode)
 
