@@ -86,7 +86,7 @@ Public Class Frm印刷枚数指定
     Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
         ' The Enter character is handled here so it never reaches the focused box; focus already
         ' moved in OnKeyDown.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
         End If
         MyBase.OnKeyPress(e)

@@ -658,7 +658,7 @@ Partial Public Class frmH1401QF
                 strMode = "削除"
                 act = Sub()
                           ' Deleting needs only the key fields SDate, Tenpo and Denp.
-                          svc.DeleteData(New JucyuDenp() With {.SDate = SDate, .Tenpo = Tenpo, .Denp = Denp, .GAMEN_ID = "H1401QF"})
+                          svc.DeleteData(New JucyuDenp() With {.SDate = SDate, .Tenpo = Tenpo, .Denp = Denp, .GAMEN_ID = gstrPGMID})
                       End Sub
             Case Else
                 Return False

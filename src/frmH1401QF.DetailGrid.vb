@@ -137,7 +137,7 @@ Partial Public Class frmH1401QF
 
             ' Moving to another row is allowed, except for a code 1 line whose Jan is still 0.
             ' That row is kept, and the cursor goes to Jan so a product code must be entered.
-            If e.RowIndex <> e.NewCellPosition.RowIndex AndAlso (Not (r = 1 AndAlso m.Jan = 0)) Then
+            If e.RowIndex <> e.NewCellPosition.RowIndex AndAlso (Not (r = QFLA.MeisaiKubn.通 AndAlso m.Jan = 0)) Then
                 Exit Sub
             End If
 
@@ -150,27 +150,27 @@ Partial Public Class frmH1401QF
             End If
 
             Select Case r
-                Case 0
+                Case QFLA.MeisaiKubn.None
                     For Each x In GetCellSelectableIfUnset()
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x
                     e.NewCellPosition = New CellPosition(e.RowIndex, Template1.Jan.CellIndex)
-                Case 1
+                Case QFLA.MeisaiKubn.通
                     For Each x In GetCellSelectableIfSyohn()
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x
                     e.NewCellPosition = New CellPosition(e.RowIndex, Template1.Jan.CellIndex)
-                Case 4
+                Case QFLA.MeisaiKubn.値引
                     For Each x In GetCellSelectableIfNebiki()
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x
                     e.NewCellPosition = New CellPosition(e.RowIndex, Template1.Urkin.CellIndex)
-                Case 5
+                Case QFLA.MeisaiKubn.運賃
                     For Each x In GetCellSelectableIfUnchin()
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x
                     e.NewCellPosition = New CellPosition(e.RowIndex, Template1.Kosu.CellIndex)
-                Case 9
+                Case QFLA.MeisaiKubn.メモ
                     For Each x In GetCellSelectableIfTekiyo()
                         DetailInputView.Item(e.RowIndex, x.Key.CellIndex).Selectable = x.Value
                     Next x

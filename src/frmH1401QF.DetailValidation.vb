@@ -41,7 +41,7 @@ Partial Public Class frmH1401QF
                 ' Types 0 and 1 leave here; a product row gets its trailing blank row from
                 ' SetJanToModel.
                 Select Case intKubn
-                    Case 0, 1
+                    Case MeisaiKubn.None, MeisaiKubn.通
                         Exit Sub
                     ' Discount and freight rows take the department from the configured
                     ' department, and its name becomes the product name.
@@ -82,7 +82,7 @@ Partial Public Class frmH1401QF
                 Dim lngJan As Long
                 Long.TryParse(e.FormattedValue, lngJan)
                 ' A row with type 0 takes no code; the edit is reverted.
-                If m.Kubn = 0 Then
+                If m.Kubn = MeisaiKubn.None Then
                     DetailInputView.CancelEdit()
                     Exit Sub
                 ElseIf lngJan = 0 Then
@@ -123,7 +123,7 @@ Partial Public Class frmH1401QF
                 Integer.TryParse(e.FormattedValue, intYsyoDenp)
                 ' This cell's value is read as the reservation number (YsyoDenp). A product row
                 ' with no reservation and no JAN is only let through on the last row.
-                If m.Kubn = 1 AndAlso intYsyoDenp = 0 AndAlso m.Jan = 0 Then
+                If m.Kubn = MeisaiKubn.通 AndAlso intYsyoDenp = 0 AndAlso m.Jan = 0 Then
                     '予約区分が予約（１）の時に商品伝票(予約管理番号)がEntryされていないとき
                     If _InputData.IndexOf(m) = _InputData.Count - 1 Then
                         '入力した行がGCMの最終行の場合（エラー出さない）
@@ -280,7 +280,7 @@ Partial Public Class frmH1401QF
                 End If
 
                 '在庫数チェック
-                If Kubn = 2 AndAlso m.Kubn = 1 AndAlso val > m.ZKosu Then
+                If Kubn = 2 AndAlso m.Kubn = MeisaiKubn.通 AndAlso val > m.ZKosu Then
                     If Not Show予約商品検索(m, m.Jan) Then
                         If IsClicked終了or中止() Then
                             Exit Sub
@@ -318,7 +318,7 @@ Partial Public Class frmH1401QF
                 If decBox = 0 Then Exit Sub
 
                 '在庫数チェック
-                If Kubn = 2 AndAlso m.Kubn = 1 AndAlso decBox * m.Irisuu > m.ZKosu Then
+                If Kubn = 2 AndAlso m.Kubn = MeisaiKubn.通 AndAlso decBox * m.Irisuu > m.ZKosu Then
                     If IsClicked終了or中止() Then
                         Exit Sub
                     End If
@@ -378,15 +378,15 @@ Partial Public Class frmH1401QF
                 ' Types 1 and 5 multiply by quantity. A discount (4) books the negated unit price
                 ' regardless of quantity, e.g. 500 gives -500. Other types keep Urkei.
                 Select Case m.Kubn
-                    Case 1
+                    Case MeisaiKubn.通
                         Dim calc As New Rounding
                         m.Urkei = calc.Round(val * m.Kosu, 0, gintRound売価)
                     Case 2, 3
                         '何もしない
-                    Case 5
+                    Case MeisaiKubn.運賃
                         Dim calc As New Rounding
                         m.Urkei = calc.Round(val * m.Kosu, 0, gintRound売価)
-                    Case 4 ' 値引
+                    Case MeisaiKubn.値引
                         Dim calc As New Rounding
                         m.Urkei = calc.Round(val * -1, 0, gintRound売価)
                     Case Else
@@ -511,15 +511,15 @@ Partial Public Class frmH1401QF
 
             '消費税区分に応じて単金を取得
             Select Case intURITAX
-                Case 0
+                Case Const_NOTAX
                     m.Urkin = .mdecUKIN
                     m.StdUkin = .mdecUKIN
                     m.Dkin = .mdecDKIN
-                Case 1
+                Case Const_UTAX
                     m.Urkin = .mdecUKINS
                     m.StdUkin = .mdecUKINS
                     m.Dkin = .mdecDKINS
-                Case 2
+                Case Const_KOUTAXUTI
                     m.Urkin = .mdecUKIN
                     m.StdUkin = .mdecUKIN
                     m.Dkin = .mdecDKIN
@@ -549,11 +549,11 @@ Partial Public Class frmH1401QF
                 If objSyorit.HasValue Then
                     If objSyorit.Value.mdecUKIN <> 0 OrElse objSyorit.Value.mdecUKINS <> 0 Then
                         Select Case m.TaxKubn
-                            Case 0
+                            Case Const_NOTAX
                                 m.Urkin = objSyorit.Value.mdecUKIN
-                            Case 1
+                            Case Const_UTAX
                                 m.Urkin = objSyorit.Value.mdecUKINS
-                            Case 2
+                            Case Const_KOUTAXUTI
                                 m.Urkin = objSyorit.Value.mdecUKIN
                         End Select
                     Else
@@ -634,32 +634,32 @@ Partial Public Class frmH1401QF
                 Dim m = TryCast(DetailInputView.Rows(e.NewIndex).DataBoundItem, DetailInputViewModel)
                 If Not IsNothing(m) Then
                     Select Case m.Kubn
-                        Case 0
+                        Case MeisaiKubn.None
 
                             For Each pair In GetCellSelectableIfUnset()
                                 DetailInputView(e.NewIndex, pair.Key.CellIndex).Selectable = pair.Value
                             Next
 
-                        Case 1
+                        Case MeisaiKubn.通
 
                             For Each pair In GetCellSelectableIfSyohn()
                                 DetailInputView(e.NewIndex, pair.Key.CellIndex).Selectable = pair.Value
                             Next
                             DetailInputView.Rows(e.NewIndex).Cells(Template1.Teika.CellIndex).Visible = String.IsNullOrWhiteSpace(m.Open1)
 
-                        Case 4 ' 値引
+                        Case MeisaiKubn.値引
 
                             For Each pair In GetCellSelectableIfNebiki()
                                 DetailInputView(e.NewIndex, pair.Key.CellIndex).Selectable = pair.Value
                             Next
 
-                        Case 5 ' 運賃
+                        Case MeisaiKubn.運賃
 
                             For Each pair In GetCellSelectableIfUnchin()
                                 DetailInputView(e.NewIndex, pair.Key.CellIndex).Selectable = pair.Value
                             Next
 
-                        Case 9 ' 適用
+                        Case MeisaiKubn.メモ
 
                             For Each pair In GetCellSelectableIfTekiyo()
                                 DetailInputView(e.NewIndex, pair.Key.CellIndex).Selectable = pair.Value

@@ -410,22 +410,22 @@ Partial Public Class frmH1401QF
         With Me
             ' Slots 1 to 15 match the gudt項目Data numbers and the KeyCtrl tags, and slot 0 is
             ' unused. mctrlKey must already hold at least 16 elements when this runs.
-            mctrlKey(1) = .cboKUBUN
-            mctrlKey(2) = .txtTenpo
-            mctrlKey(3) = .txt顧客
-            mctrlKey(4) = .txt納入先
-            mctrlKey(5) = .txt依頼主
-            mctrlKey(6) = .btnChangeKyakuModel
-            mctrlKey(7) = .txtTanto
-            mctrlKey(8) = .txt受注Tanto
-            mctrlKey(9) = .txt客先担当者
-            mctrlKey(10) = .txtS_Date
+            mctrlKey(KeyCtrl.区分) = .cboKUBUN
+            mctrlKey(KeyCtrl.店舗) = .txtTenpo
+            mctrlKey(KeyCtrl.顧客) = .txt顧客
+            mctrlKey(KeyCtrl.納入先) = .txt納入先
+            mctrlKey(KeyCtrl.依頼主) = .txt依頼主
+            mctrlKey(KeyCtrl.納入先依頼主変更) = .btnChangeKyakuModel
+            mctrlKey(KeyCtrl.担当者) = .txtTanto
+            mctrlKey(KeyCtrl.受注担当者) = .txt受注Tanto
+            mctrlKey(KeyCtrl.客先担当者) = .txt客先担当者
+            mctrlKey(KeyCtrl.受注日付) = .txtS_Date
             '代引区分、配送区分
-            mctrlKey(11) = .cbo代引区分
-            mctrlKey(12) = .cbo配送区分
-            mctrlKey(13) = .txtDenp
-            mctrlKey(14) = .lbl受注連番CD
-            mctrlKey(15) = .txt摘要
+            mctrlKey(KeyCtrl.代引区分) = .cbo代引区分
+            mctrlKey(KeyCtrl.配送区分) = .cbo配送区分
+            mctrlKey(KeyCtrl.伝票番号) = .txtDenp
+            mctrlKey(KeyCtrl.受注連番) = .lbl受注連番CD
+            mctrlKey(KeyCtrl.摘要) = .txt摘要
         End With
 
         '-----------------------------------
@@ -525,49 +525,49 @@ Partial Public Class frmH1401QF
         ' index, tab stop, focus, new-set, memo1, memo2. For example "店舗,3,0,2,1,0,,," gives level
         ' 3, TabIndex 2 and TabStop True.
         strKB = Split(mXml画面定義.Xml区分, ",")
-        Call sub各項目定義変換処理(strKB, 1)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.区分)
 
         strKB = Split(mXml画面定義.Xml店舗, ",")
-        Call sub各項目定義変換処理(strKB, 2)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.店舗)
 
         strKB = Split(mXml画面定義.Xml顧客, ",")
-        Call sub各項目定義変換処理(strKB, 3)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.顧客)
 
         strKB = Split(mXml画面定義.Xml納入先, ",")
-        Call sub各項目定義変換処理(strKB, 4)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.納入先)
 
         strKB = Split(mXml画面定義.Xml依頼主, ",")
-        Call sub各項目定義変換処理(strKB, 5)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.依頼主)
 
         strKB = Split(mXml画面定義.Xml納入先依頼主変更, ",")
-        Call sub各項目定義変換処理(strKB, 6)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.納入先依頼主変更)
 
         strKB = Split(mXml画面定義.Xml担当者, ",")
-        Call sub各項目定義変換処理(strKB, 7)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.担当者)
 
         strKB = Split(mXml画面定義.Xml受注担当者, ",")
-        Call sub各項目定義変換処理(strKB, 8)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.受注担当者)
 
         strKB = Split(mXml画面定義.Xml客先担当者, ",")
-        Call sub各項目定義変換処理(strKB, 9)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.客先担当者)
 
         strKB = Split(mXml画面定義.Xml受注日付, ",")
-        Call sub各項目定義変換処理(strKB, 10)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.受注日付)
 
         strKB = Split(mXml画面定義.Xml代引区分, ",")
-        Call sub各項目定義変換処理(strKB, 11)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.代引区分)
 
         strKB = Split(mXml画面定義.Xml配送区分, ",")
-        Call sub各項目定義変換処理(strKB, 12)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.配送区分)
 
         strKB = Split(mXml画面定義.Xml伝票番号, ",")
-        Call sub各項目定義変換処理(strKB, 13)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.伝票番号)
 
         strKB = Split(mXml画面定義.Xml受注連番, ",")
-        Call sub各項目定義変換処理(strKB, 14)
+        Call sub各項目定義変換処理(strKB, KeyCtrl.受注連番)
 
         strKB = Split(mXml画面定義.Xml摘要, ",")
-        sub各項目定義変換処理(strKB, 15)
+        sub各項目定義変換処理(strKB, KeyCtrl.摘要)
     End Sub
 
     Private Sub sub各項目定義変換処理(ByVal strData() As String, ByVal intI As Integer)
@@ -589,25 +589,25 @@ Partial Public Class frmH1401QF
 
     Private Sub sub画面項目セット処理()
         With Me
-            Call subSet画面項目属性(1, .lbl区分, .cboKUBUN)
-            Call subSet画面項目属性(2, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
-            Call subSet画面項目属性(3, .lbl顧客CCD, .txt顧客, .lbl顧客NM)
-            Call subSet画面項目属性(4, .lbl納入先CD, .txt納入先, .lbl納入先NM)
-            Call subSet画面項目属性(5, .lbl依頼主CD, .txt依頼主, .lbl依頼主NM)
+            Call subSet画面項目属性(KeyCtrl.区分, .lbl区分, .cboKUBUN)
+            Call subSet画面項目属性(KeyCtrl.店舗, .lblTenpoCD, .txtTenpo, .lblTenpoNM)
+            Call subSet画面項目属性(KeyCtrl.顧客, .lbl顧客CCD, .txt顧客, .lbl顧客NM)
+            Call subSet画面項目属性(KeyCtrl.納入先, .lbl納入先CD, .txt納入先, .lbl納入先NM)
+            Call subSet画面項目属性(KeyCtrl.依頼主, .lbl依頼主CD, .txt依頼主, .lbl依頼主NM)
             '納入先依頼主ボタン
-            Me.btnChangeKyakuModel.Visible = (gudt項目Data(6).intLevel > 0)
-            Me.btnChangeKyakuModel.Text = gudt項目Data(6).strName.Trim()
-            Call subSet画面項目属性(7, .lblTantoCD, .txtTanto, .lblTantoNM)
-            Call subSet画面項目属性(8, .lbl受注TantoCD, .txt受注Tanto, .lbl受注TantoNM)
-            Call subSet画面項目属性(9, .lbl客先担当者, .txt客先担当者)
-            Call subSet画面項目属性(10, .lblDDate, .txtS_Date)
+            Me.btnChangeKyakuModel.Visible = (gudt項目Data(KeyCtrl.納入先依頼主変更).intLevel > 0)
+            Me.btnChangeKyakuModel.Text = gudt項目Data(KeyCtrl.納入先依頼主変更).strName.Trim()
+            Call subSet画面項目属性(KeyCtrl.担当者, .lblTantoCD, .txtTanto, .lblTantoNM)
+            Call subSet画面項目属性(KeyCtrl.受注担当者, .lbl受注TantoCD, .txt受注Tanto, .lbl受注TantoNM)
+            Call subSet画面項目属性(KeyCtrl.客先担当者, .lbl客先担当者, .txt客先担当者)
+            Call subSet画面項目属性(KeyCtrl.受注日付, .lblDDate, .txtS_Date)
             '代引区分、配送区分
-            Call subSet画面項目属性(11, .lbl代引区分, .cbo代引区分)
-            Call subSet画面項目属性(12, .lbl配送区分, .cbo配送区分)
-            Call subSet画面項目属性(13, .lblDenp, .txtDenp)
+            Call subSet画面項目属性(KeyCtrl.代引区分, .lbl代引区分, .cbo代引区分)
+            Call subSet画面項目属性(KeyCtrl.配送区分, .lbl配送区分, .cbo配送区分)
+            Call subSet画面項目属性(KeyCtrl.伝票番号, .lblDenp, .txtDenp)
             '受注連番
-            Call subSet画面項目属性(14, .lbl受注連番, .lbl受注連番CD)
-            Call subSet画面項目属性(15, .lbl摘要, .txt摘要)
+            Call subSet画面項目属性(KeyCtrl.受注連番, .lbl受注連番, .lbl受注連番CD)
+            Call subSet画面項目属性(KeyCtrl.摘要, .lbl摘要, .txt摘要)
         End With
     End Sub
 

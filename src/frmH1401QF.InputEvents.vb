@@ -168,7 +168,7 @@ Partial Public Class frmH1401QF
         ' field's index, and both the message and the focus use it.
         For i = 2 To 15
             Select Case i
-                Case 6, 9, 14, 15
+                Case KeyCtrl.納入先依頼主変更, KeyCtrl.客先担当者, KeyCtrl.受注連番, KeyCtrl.摘要
                     Continue For
                 Case Else
                     If Me.mctrlKey(i).Text = "" Then
@@ -189,7 +189,7 @@ Partial Public Class frmH1401QF
         Dim intChkFlg As Integer = 0
 
         If Not Exists(gdtbTENPO, Me.Tenpo) Then
-            intChkFlg = 2
+            intChkFlg = KeyCtrl.店舗
         End If
 
         If intChkFlg = 0 Then
@@ -202,7 +202,7 @@ Partial Public Class frmH1401QF
 
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    intChkFlg = 3
+                    intChkFlg = KeyCtrl.顧客
                 End If
             End If
         End If
@@ -212,7 +212,7 @@ Partial Public Class frmH1401QF
                 gobjKmf.mlngCd = Me.NohinKyaku
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    intChkFlg = 4
+                    intChkFlg = KeyCtrl.納入先
                 End If
             End If
         End If
@@ -222,14 +222,14 @@ Partial Public Class frmH1401QF
                 gobjKmf.mlngCd = Me.IraiKyaku
                 gobjKmf.mintKaisya = gintIni会社
                 If gobjKmf.fncKmf_Check() = False Then
-                    intChkFlg = 5
+                    intChkFlg = KeyCtrl.依頼主
                 End If
             End If
         End If
 
         If intChkFlg = 0 Then
             If Exists(gdtbTANTO, Me.Tanto) = False Then
-                intChkFlg = 7
+                intChkFlg = KeyCtrl.担当者
             End If
         End If
 
@@ -263,8 +263,8 @@ Partial Public Class frmH1401QF
                     Select Case ii
                         ' strNewSet is read as a number for the combo boxes (fields 1, 11, 12). A
                         ' value that is not numeric makes CInt throw.
-                        Case 1 : cboKUBUN.SelectedIndex = CInt(.strNewSet)
-                        Case 2
+                        Case KeyCtrl.区分 : cboKUBUN.SelectedIndex = CInt(.strNewSet)
+                        Case KeyCtrl.店舗
 
                             ' gintIni処理店舗 is used unless it equals 99999, in which case gintIni店舗
                             ' is used.
@@ -277,30 +277,30 @@ Partial Public Class frmH1401QF
                                 lblTenpoNM.Text = fncGetNM_MyTable(gdtbTENPO, gintIni店舗)
                             End If
 
-                        Case 3
+                        Case KeyCtrl.顧客
                             mctrlKey(ii).Text = .strNewSet
                             lbl顧客NM.Text = ""
                             _KyakuData = Nothing
                             lbl売価区分Nm.Text = String.Empty
-                        Case 4
+                        Case KeyCtrl.納入先
                             mctrlKey(ii).Text = .strNewSet
                             lbl納入先NM.Text = ""
                             _NohinKyakuData = New KyakuModel
-                        Case 5
+                        Case KeyCtrl.依頼主
                             mctrlKey(ii).Text = .strNewSet
                             lbl依頼主NM.Text = ""
                             _IraiKyakuData = New KyakuModel
-                        Case 6
+                        Case KeyCtrl.納入先依頼主変更
 
-                        Case 7
+                        Case KeyCtrl.担当者
                             mctrlKey(ii).Text = ""
                             lblTantoNM.Text = ""
 
-                        Case 8
+                        Case KeyCtrl.受注担当者
                             mctrlKey(ii).Text = ""
                             lbl受注TantoNM.Text = String.Empty
 
-                        Case 10
+                        Case KeyCtrl.受注日付
                             ' A blank or zero setting leaves the date empty. Any other number puts
                             ' today's date in yyyy/MM/dd form.
                             If Trim(.strNewSet) = "" OrElse CInt(.strNewSet) = 0 Then
@@ -311,8 +311,8 @@ Partial Public Class frmH1401QF
 
                             End If
 
-                        Case 11 : cbo代引区分.SelectedIndex = CInt(.strNewSet)
-                        Case 12 : cbo配送区分.SelectedIndex = CInt(.strNewSet)
+                        Case KeyCtrl.代引区分 : cbo代引区分.SelectedIndex = CInt(.strNewSet)
+                        Case KeyCtrl.配送区分 : cbo配送区分.SelectedIndex = CInt(.strNewSet)
 
                         ' Fields 9 and 13 to 15 take strNewSet as it is. Field 6 is left
                         ' unchanged.
@@ -340,7 +340,7 @@ Partial Public Class frmH1401QF
                 Exit Sub
             End If
         Next
-        mctrlKey(1).Focus()
+        mctrlKey(KeyCtrl.区分).Focus()
         mblnChk_Cancel = False
 
     End Sub

@@ -125,7 +125,7 @@ Partial Public Class frmH1401QF
 
 				'単価転写
 				Select Case .intTAXKUBN
-					Case 0
+					Case clsQFLA.Const_NOTAX
 						.decURKIN = inputRow.Urkin
 						'単価主従マスタから取得した時マスター値をそのまま使用する
 						If inputRow.Kubn = clsQFLA.MeisaiKubn.通 AndAlso inputRow.Urkin = inputRow.stSyohn.mdecUKIN Then
@@ -133,7 +133,7 @@ Partial Public Class frmH1401QF
 						Else
 							.decURKINS = taxCalculator.GetPriceWithTax(.decURKIN, .intBUMON)
 						End If
-					Case 1
+					Case clsQFLA.Const_UTAX
 						.decURKINS = inputRow.Urkin
 						'単価主従マスタから取得した時マスター値をそのまま使用する
 						If inputRow.Kubn = clsQFLA.MeisaiKubn.通 AndAlso inputRow.Urkin = inputRow.stSyohn.mdecUKINS Then
@@ -141,7 +141,7 @@ Partial Public Class frmH1401QF
 						Else
 							.decURKIN = taxCalculator.GetPriceWithoutTax(.decURKINS, .intBUMON)
 						End If
-					Case 2
+					Case clsQFLA.Const_KOUTAXUTI
 						.decURKIN = inputRow.Urkin
 						.decURKINS = inputRow.Urkin
 				End Select
@@ -202,7 +202,7 @@ Partial Public Class frmH1401QF
 				Select Case mei.MeisaiKubn
                     Case clsQFLA.MeisaiKubn.通, clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.割振ヘッダー
                         '内消費税
-                        If mei.intTAXKUBN = 1 Then
+                        If mei.intTAXKUBN = clsQFLA.Const_UTAX Then
                             '納品額消費税
                             Dim dec按分税額 As Decimal = mei.decURKES * calculator.IncludingTax / calculator.IncludedAmount
                             dec按分税額 = System.Math.Round(dec按分税額, MidpointRounding.AwayFromZero)
@@ -245,7 +245,7 @@ Partial Public Class frmH1401QF
 			For Each mei As clsQFLA.JucyuDetail In meisai
 				Select Case mei.MeisaiKubn
 					Case clsQFLA.MeisaiKubn.通, clsQFLA.MeisaiKubn.返品, clsQFLA.MeisaiKubn.割振ヘッダー
-						If mei.intTAXKUBN = 0 Then
+						If mei.intTAXKUBN = clsQFLA.Const_NOTAX Then
 							'受注額消費税
 							Dim dec按分税額 As Decimal = mei.decURKEN * calculator.ExcludingTax / calculator.ExcludedAmount
 							dec按分税額 = System.Math.Round(dec按分税額, MidpointRounding.AwayFromZero)

@@ -28,7 +28,7 @@ Public Class frm受注履歴
 
         KyakuCtrl.ReadOnly = True
         ' Asterisks are removed from the item name before it is used as the title.
-        KyakuCtrl.Title = gudt項目Data(3).strName.Trim().Replace("*", String.Empty)
+        KyakuCtrl.Title = gudt項目Data(KeyCtrl.顧客).strName.Trim().Replace("*", String.Empty)
         KyakuCtrl.SetKyakuModel(kyakuData)
 
         'インスタンス作成
@@ -96,9 +96,9 @@ Public Class frm受注履歴
             ' Categories 0 and 2 show URKIN and category 1 shows URKINS. Any other value leaves
             ' Urkin at its default.
             Select Case dto.TAXKUBN
-                Case 0, 2
+                Case clsQFLA.Const_NOTAX, clsQFLA.Const_KOUTAXUTI
                     .Urkin = dto.URKIN
-                Case 1
+                Case clsQFLA.Const_UTAX
                     .Urkin = dto.URKINS
             End Select
             .Kosu = dto.KOSU
@@ -116,9 +116,8 @@ Public Class frm受注履歴
                 Case Keys.Enter, Keys.Up, Keys.Down
                     e.Handled = True        'こうしないと２度おちする
 
-                    ' 38 is Keys.Up. Enter and Down move forward with Tab, and Up moves back with
-                    ' Shift+Tab.
-                    If e.KeyCode <> 38 Then
+                    ' Enter and Down move forward with Tab, and Up moves back with Shift+Tab.
+                    If e.KeyCode <> Keys.Up Then
                         '下キー
                         SendKeys.Send("{TAB}")
                     Else

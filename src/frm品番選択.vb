@@ -90,7 +90,7 @@ Public Class frm品番選択
             .mcntFPcolBColor(F決定) = Color.WhiteSmoke
             .mcntFPcolFColor(F決定) = Color.DarkGreen
 
-            Me.cntFP.cntsubFP_Disp(F終了)
+            Me.cntFP.cntsubFP_Disp(1)
         End With
 
         MyBase.OnLoad(e)

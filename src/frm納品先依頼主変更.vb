@@ -41,10 +41,11 @@ Public Class frm納品先依頼主変更
             .Text = " "
         End With
 
-        ' Titles come from item data entries 4 and 5, with surrounding spaces and any "*" removed.
-        Me.NohinKyakuCtrl.Title = gudt項目Data(4).strName.Trim.Replace("*", String.Empty)
+        ' Titles come from the item data of 納入先 and 依頼主, with surrounding spaces and any "*"
+        ' removed.
+        Me.NohinKyakuCtrl.Title = gudt項目Data(KeyCtrl.納入先).strName.Trim.Replace("*", String.Empty)
         Me.NohinKyakuCtrl.SetKyakuModel(nohinKyakuData)
-        Me.IraiKyakuCtrl.Title = gudt項目Data(5).strName.Trim.Replace("*", String.Empty)
+        Me.IraiKyakuCtrl.Title = gudt項目Data(KeyCtrl.依頼主).strName.Trim.Replace("*", String.Empty)
         Me.IraiKyakuCtrl.SetKyakuModel(iraiKyakuData)
 
         AddHandler Me.NohinKyakuCtrl.IrkmfCd.KeyDown, AddressOf NohinIrkmfCd_KeyDown
@@ -130,7 +131,7 @@ Public Class frm納品先依頼主変更
         'ヘッダーパネル項目表示設定
         '----------------------------
         Me.CntHP.mcntHP_Init()  'ヘッダパネルセット
-        Me.CntHP.mcntHP_NAME(0) = gudt項目Data(6).strName.Trim
+        Me.CntHP.mcntHP_NAME(0) = gudt項目Data(KeyCtrl.納入先依頼主変更).strName.Trim
         Me.CntHP.mcntHP_Disp()  'ヘッダパネル表示
 
         '----------------------------
