@@ -59,7 +59,7 @@ Partial Public Class frmH1401QF
         End With
     End Sub
 
-    Private Sub GcMultiRow1_CellParsing(sender As Object, e As CellParsingEventArgs) Handles DetailInputView.CellParsing
+    Private Sub DetailInputView_CellParsing(sender As Object, e As CellParsingEventArgs) Handles DetailInputView.CellParsing
         If e.RowIndex < 0 Then
             Exit Sub
         End If
@@ -125,7 +125,7 @@ Partial Public Class frmH1401QF
     ''' does not parse leaves r at 0, so that row is handled as unset. Codes other than 0, 1, 4, 5
     ''' and 9 change nothing, and the cursor moves on as normal.
     ''' </summary>
-    Private Sub GcMultiRow1_NewCellPositionNeeded(sender As Object, e As NewCellPositionNeededEventArgs) Handles DetailInputView.NewCellPositionNeeded
+    Private Sub DetailInputView_NewCellPositionNeeded(sender As Object, e As NewCellPositionNeededEventArgs) Handles DetailInputView.NewCellPositionNeeded
         If Me.DetailInputView.CurrentCell.CellIndex = Template1.Kubn.CellIndex Then
             If e.RowIndex < 0 Then Exit Sub
 

@@ -9,7 +9,7 @@ Partial Public Class frmH1401QF
     ''' text selected and a footer message shown. After 終了/中止 is clicked, errors are not raised, so
     ''' the screen can close with a bad cell.
     ''' </summary>
-    Private Sub GcMultiRow1_CellValidating(sender As Object, e As CellValidatingEventArgs) Handles DetailInputView.CellValidating
+    Private Sub DetailInputView_CellValidating(sender As Object, e As CellValidatingEventArgs) Handles DetailInputView.CellValidating
         If e.RowIndex < 0 Then
             Exit Sub
         End If
@@ -678,7 +678,7 @@ Partial Public Class frmH1401QF
         End If
     End Sub
 
-    Private Sub GcMultiRow1_RowEnter(sender As Object, e As CellEventArgs) Handles DetailInputView.RowEnter
+    Private Sub DetailInputView_RowEnter(sender As Object, e As CellEventArgs) Handles DetailInputView.RowEnter
         If e.RowIndex < 0 Then
             Exit Sub
         End If

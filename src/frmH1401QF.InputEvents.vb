@@ -377,7 +377,7 @@ Partial Public Class frmH1401QF
     End Sub
 
 
-    Private Sub HeddaControl_GotFocus(sender As Object, e As EventArgs) _
+    Private Sub HeaderControl_GotFocus(sender As Object, e As EventArgs) _
             Handles txtDenp.GotFocus, txtS_Date.GotFocus, txtTenpo.GotFocus,
                     txtTanto.GotFocus, txt顧客.GotFocus, cboKUBUN.GotFocus,
                     txt納入先.GotFocus, txt依頼主.GotFocus, txt客先担当者.GotFocus, cbo配送区分.GotFocus, cbo代引区分.GotFocus
@@ -588,7 +588,7 @@ Partial Public Class frmH1401QF
 
 
 
-    Private Sub txtDDate_DoubleClick(sender As Object, e As EventArgs) Handles txtS_Date.DoubleClick
+    Private Sub txtS_Date_DoubleClick(sender As Object, e As EventArgs) Handles txtS_Date.DoubleClick
         If subShowCalendar(sender) Then SelectNextControl(txtS_Date, True, True, True, True)
     End Sub
 
@@ -596,7 +596,7 @@ Partial Public Class frmH1401QF
         If subShowCalendar(txtS_Date) Then SelectNextControl(txtS_Date, True, True, True, True)
     End Sub
 
-    Private Sub txtDDate_KeyDown(sender As Object, e As KeyEventArgs) Handles txtS_Date.KeyDown
+    Private Sub txtS_Date_KeyDown(sender As Object, e As KeyEventArgs) Handles txtS_Date.KeyDown
         If e.KeyCode = Keys.Home Then
             If subShowCalendar(sender) Then SelectNextControl(txtS_Date, True, True, True, True)
         End If
@@ -604,7 +604,7 @@ Partial Public Class frmH1401QF
 
 #Region "mrsメニュー関連"
 
-    Private Sub mrsMeisai_CellEnter(sender As Object, e As CellEventArgs) Handles DetailInputView.CellEnter
+    Private Sub DetailInputView_CellEnter(sender As Object, e As CellEventArgs) Handles DetailInputView.CellEnter
 
         ' These flags are reset on every cell entry, even when the guidance message is kept.
         mblnFlgMrsNG = False

@@ -572,7 +572,7 @@ Partial Public Class frmH1401QF
 
 
 
-	Private Sub mrsMeisai_EditingControlShowing(sender As Object, e As EditingControlShowingEventArgs) Handles DetailInputView.EditingControlShowing
+	Private Sub DetailInputView_EditingControlShowing(sender As Object, e As EditingControlShowingEventArgs) Handles DetailInputView.EditingControlShowing
 		Dim ctrlTextBox As Control = e.Control
 		If ctrlTextBox Is Nothing Then
 			Return
