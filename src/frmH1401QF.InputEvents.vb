@@ -718,8 +718,6 @@ Partial Public Class frmH1401QF
     ''' </summary>
     Private Function fncShowMaster(ByRef sender As Object, blnDoubleClick As Boolean) As Integer
         If Me.DetailInputView.RowCount > 0 Then
-            Dim intRowIndex As Integer = Me.DetailInputView.CurrentRow.Index
-
             Select Case Me.DetailInputView.CurrentCell.CellIndex
                 Case Template1.Jan.CellIndex
                     'JAN
